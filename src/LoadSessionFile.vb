@@ -486,7 +486,7 @@ ForcastSkip1:
                     BaseMoonDate = CDate(TmpStr2)
 MoonSkip1:
 
-                    Call MoonPhase.CalculateMoonPhase()
+                    Call MoonPhase.MoonPhaseSubroutine()
                     MainConsole.DefInstance.LastUpdateOn.Text = LoadResString(LangID + 1032) & BaseMoonDate
                 Case "[Alert]"
                     '-------------------------------------------

@@ -409,7 +409,7 @@ End Sub
 			Call LoadLastSession("save.txt")
 		End If
         If (SaveSession = False) And (GetSetting("WeatherMachine", "FTPSession", "GetDataFromWMR", "") = "Yes") Then
-            Call MoonPhase.CalculateMoonPhase()
+            Call MoonPhase.MoonPhaseSubroutine()
         End If
         Dim S As String
         S = Command()

@@ -310,7 +310,7 @@ Partial Friend Class MainConsole
             DefInstance.SendTempDataToChart()
         End If
 
-        MoonPhase.UpdateMoonImage()
+        MoonPhase.MoonPhaseSubroutine()
 
     End Sub
 	

@@ -358,6 +358,15 @@ SendDataToFTPSiteERR:
         LogProblem()
         Exit Sub
     End Sub
+
+    Private DebugStr As String
+
+    ''' <summary>
+    ''' Appends DebugStr, stamped with the time, to problems.log in the working folder.
+    ''' </summary>
+    Private Sub LogProblem()
+        System.IO.File.AppendAllText("problems.log", Now & "  " & DebugStr & vbNewLine)
+    End Sub
     ''' <summary>
     ''' Completion loads ftpsave.txt as the last session. This runs inside the wait loop of
     ''' GetDataFromFTPSite, before the Close command is sent.
