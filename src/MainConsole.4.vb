@@ -285,6 +285,22 @@ End Sub
 
 
     '====================================================================================
+    Private Loaded As Boolean
+
+    ''' <summary>
+    ''' Mono raises Load again each time it recreates the window, as a change of ShowInTaskbar
+    ''' does, and brings the new window up restored. The console loads once, and a window that
+    ''' left the taskbar on being minimized is minimized again.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
+        If Not Loaded Then
+            Loaded = True
+            MyBase.OnLoad(e)
+        ElseIf Not ShowInTaskbar Then
+            BeginInvoke(New MethodInvoker(Sub() WindowState = FormWindowState.Minimized))
+        End If
+    End Sub
+
     Private Sub MainConsole_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Resize
         ' Nothing here sets ShowInTaskbar back to True when the window is restored.
         If Me.WindowState = FormWindowState.Minimized Then

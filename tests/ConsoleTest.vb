@@ -8,6 +8,7 @@ Public MustInherit Class ConsoleTest
     Implements IDisposable
 
     Friend ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
+    Private Started As New List(Of Form)
 
     Protected Sub New()
         IO.Directory.CreateDirectory(Folder)
@@ -27,13 +28,43 @@ Public MustInherit Class ConsoleTest
     Friend Function StartConsole() As MainConsole
         MainConsole.DefInstance = Nothing
         Dim Console As MainConsole = Global.WeatherMachine.My.MyProject.Forms.MainConsole
+        Started.Add(Console)
         Console.Show()
         Application.DoEvents()
         Return Console
     End Function
 
+    ''' <summary>
+    ''' The station's bytes for one frame given in hex, between the 255 bytes that frame it.
+    ''' </summary>
+    Friend Shared Function Frame(ByVal Hex As String) As String
+        Frame = Chr(255) & Chr(255)
+        For Each Pair As String In Hex.Split(" "c)
+            Frame &= Chr(CInt("&H" & Pair))
+        Next
+        Frame &= Chr(255)
+    End Function
+
+    ''' <summary>
+    ''' Clicks a control that has no PerformClick, such as a picture.
+    ''' </summary>
+    Friend Shared Sub Click(ByVal Target As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' Runs the message loop until Done holds, for ten seconds at most.
+    ''' </summary>
+    Friend Shared Sub PumpUntil(ByVal Done As Func(Of Boolean))
+        Dim Watch As Diagnostics.Stopwatch = Diagnostics.Stopwatch.StartNew()
+        Do Until Done() OrElse Watch.Elapsed.TotalSeconds > 10
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop
+    End Sub
+
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
+        For Each Open As Form In Application.OpenForms.Cast(Of Form)().Concat(Started).ToList()
             Open.Dispose()
         Next
         IO.Directory.SetCurrentDirectory(IO.Path.GetTempPath())

@@ -1,0 +1,83 @@
+''' <summary>
+''' The jobs that run on the console's own code: its toggles, menus, replay and tray.
+''' </summary>
+Public Class ConsoleJobTests
+    Inherits ConsoleTest
+
+    <Fact>
+    Public Sub HighLowButtonsToggleBetweenHighestAndLowest()
+        Dim Console As MainConsole = StartConsole()
+        Console.ProcessByteString(Frame("03 00 15 02 65 14 00"))
+        Console.ProcessByteString(Frame("03 00 05 81 65 14 00"))
+        Assert.Equal("High", Console.LabelOutsideHighLow.Text)
+        Assert.Equal("70.7°F", Console.OutsideHighLow.Text)
+        Console.ChangeOutsideLowHigh.PerformClick()
+        Assert.Equal("Low", Console.LabelOutsideHighLow.Text)
+        Assert.Equal("13.1°F", Console.OutsideHighLow.Text)
+        Console.ChangeOutsideLowHigh.PerformClick()
+        Assert.Equal("High", Console.LabelOutsideHighLow.Text)
+    End Sub
+
+    <Fact>
+    Public Sub HighLowButtonWaitsForAReading()
+        Dim Console As MainConsole = StartConsole()
+        Console.ChangeInsideLowHigh.PerformClick()
+        Console.Sens2HighLowButton.PerformClick()
+        Assert.Equal("High", Console.LabelInsideHighLow.Text)
+        Assert.Equal("High", Console.Sens2HighLowLabel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SensorViewCyclesThroughOutsideAndTheThreeSensors()
+        Dim Console As MainConsole = StartConsole()
+        Dim Frames() As GroupBox = {Console.OutsideFrame, Console.Sens1Frame, Console.Sens2Frame, Console.Sens3Frame, Console.OutsideFrame}
+        For Shown As Integer = 0 To 4
+            Assert.Equal({Shown Mod 4 = 0, Shown = 1, Shown = 2, Shown = 3}, Frames.Take(4).Select(Function(f) f.Visible).ToArray())
+            Console.ChangeSensorView.PerformClick()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub ByteDataAndSaveSessionTogglesAreKept()
+        Dim Console As MainConsole = StartConsole()
+        Assert.False(Console.DebugWindow.Visible)
+        Console.ShowData.PerformClick()
+        Assert.True(Console.DebugWindow.Visible)
+        Assert.Equal("on", GetSetting("WeatherMachine", "Startup", "DebugWindow"))
+        Console.SaveSessionMenu.PerformClick()
+        Assert.False(Console.SaveSession)
+        Assert.Equal("off", GetSetting("WeatherMachine", "Startup", "SaveSession"))
+        Console.Dispose()
+        Console = StartConsole()
+        Assert.True(Console.ShowData.Checked)
+        Assert.False(Console.SaveSessionMenu.Checked)
+    End Sub
+
+    <Fact>
+    Public Sub PlaybackPictureReplaysTheDiary()
+        IO.File.WriteAllText("diary.txt", Frame("03 00 15 02 65 14 00") & Frame("05 00 35 02 40 09 DA C0 00 80 00"))
+        Dim Console As MainConsole = StartConsole()
+        Click(Console.Image7)
+        PumpUntil(Function() Not Console.PlayBackTimer.Enabled)
+        Assert.Equal("70.7°F", Console.OutsideTemp.Text)
+        Assert.Equal("74.3°F", Console.InsideTemp.Text)
+        Assert.Equal("1013mb", Console.BaroPressure.Text)
+    End Sub
+
+    <Fact>
+    Public Sub MinimizedConsoleLeavesTheTaskbarAndTheTrayRestoresIt()
+        Dim Console As MainConsole = StartConsole()
+        Console.WindowState = FormWindowState.Minimized
+        PumpUntil(Function() Not Console.ShowInTaskbar)
+        Assert.False(Console.ShowInTaskbar)
+        Console.ContextRestoreMenu.PerformClick()
+        Assert.Equal(FormWindowState.Normal, Console.WindowState)
+        Assert.True(Console.ShowInTaskbar)
+        Console.ContextExitMenu.PerformClick()
+        Assert.True(Console.IsDisposed)
+        Console = StartConsole()
+        Console.MenuExit.PerformClick()
+        Assert.True(Console.IsDisposed)
+    End Sub
+
+End Class
