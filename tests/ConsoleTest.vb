@@ -7,6 +7,12 @@
 Public MustInherit Class ConsoleTest
     Implements IDisposable
 
+    ' Frames of each kind, as the station stand-in sends them (see stubs/station.frames).
+    Friend Const Wind As String = "00 00 45 32 05 27 00 08 00"
+    Friend Const Rain As String = "01 00 12 00 34 01 56 00 30 07 15 12 26 00"
+    Friend Const Outside As String = "03 00 15 02 65 14 00"
+    Friend Const Inside918 As String = "05 00 35 02 40 09 DA C0 00 80 00"
+
     Friend ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())
     Private Started As New List(Of Form)
 
