@@ -1,7 +1,8 @@
 ' Stand-in for the MSChart ActiveX control (AxMSChart20Lib.AxMSChart and the MSChart20Lib types), a
 ' renderer that is not on this machine. A plain chart: it keeps ChartData (a two-dimensional array;
 ' the column of strings holds the row labels) and the axis settings, and paints each numeric column
-' as a line within its axis range: the first on Y2 once Y2 has a range of its own, the others on Y.
+' as a line through its points within its axis range: the first on Y2 once Y2 has a range of its
+' own, the others on Y.
 
 Imports System.Collections.Generic
 
@@ -179,6 +180,7 @@ Namespace AxMSChart20Lib
                 End If
                 Dim Point As New PointF(CSng((Row - First) * (Width - 1) / (Rows - 1)), CSng((Height - 1) * (High - CDbl(Value)) / (High - Low)))
                 If Previous.HasValue Then g.DrawLine(Pen, Previous.Value, Point)
+                g.FillEllipse(Pen.Brush, Point.X - 2, Point.Y - 2, 4, 4)
                 Previous = Point
             Next
         End Sub

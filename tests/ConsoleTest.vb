@@ -59,6 +59,13 @@ Public MustInherit Class ConsoleTest
     End Sub
 
     ''' <summary>
+    ''' One tick of a timer, as its interval's end gives it.
+    ''' </summary>
+    Friend Shared Sub Tick(ByVal Target As Timer)
+        GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
     ''' Runs the message loop until Done holds, for ten seconds at most.
     ''' </summary>
     Friend Shared Sub PumpUntil(ByVal Done As Func(Of Boolean))
