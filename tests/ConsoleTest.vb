@@ -52,6 +52,13 @@ Public MustInherit Class ConsoleTest
     End Function
 
     ''' <summary>
+    ''' The bytes on the wire for the characters of frames, one byte a character.
+    ''' </summary>
+    Friend Shared Function Bytes(ByVal Frames As String) As Byte()
+        Return Frames.Select(Function(Character) CByte(Asc(Character))).ToArray()
+    End Function
+
+    ''' <summary>
     ''' Clicks a control that has no PerformClick, such as a picture.
     ''' </summary>
     Friend Shared Sub Click(ByVal Target As Control)
@@ -64,6 +71,23 @@ Public MustInherit Class ConsoleTest
     Friend Shared Sub Tick(ByVal Target As Timer)
         GetType(Timer).GetMethod("OnTick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Target, New Object() {EventArgs.Empty})
     End Sub
+
+    ''' <summary>
+    ''' Runs Action and gives back the text of the message box that it shows, which is closed.
+    ''' </summary>
+    Friend Shared Function MessageOf(ByVal Action As Action) As String
+        Dim Text As String = Nothing
+        Using Watch As New Timer With {.Interval = 50, .Enabled = True}
+            AddHandler Watch.Tick, Sub()
+                                       For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Open) Open.GetType().Name = "MessageBoxForm").ToList()
+                                           Text = CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
+                                           Box.Close()
+                                       Next
+                                   End Sub
+            Action()
+        End Using
+        Return Text
+    End Function
 
     ''' <summary>
     ''' Runs the message loop until Done holds, for ten seconds at most.
