@@ -100,7 +100,7 @@ Public MustInherit Class ConsoleTest
         Loop
     End Sub
 
-    Public Sub Dispose() Implements IDisposable.Dispose
+    Public Overridable Sub Dispose() Implements IDisposable.Dispose
         For Each Open As Form In Application.OpenForms.Cast(Of Form)().Concat(Started).ToList()
             Open.Dispose()
         Next
