@@ -205,7 +205,7 @@ Partial Friend Class MainConsole
             Case "Sensor3 Temperature"
                 FormatValue = InitializeVars.OutsideTemp3ValConvert
             Case "Sensor3 Dew"
-                FormatValue = InitializeVars.OutsideTemp3ValConvert
+                FormatValue = InitializeVars.OutsideDew3ValConvert
             Case "Sensor3 Humidity"
                 FormatValue = InitializeVars.OutsideHumid3ValConvert
             Case "Barometric Pressure"

@@ -6,8 +6,7 @@ Imports System.BitConverter
 Partial Friend Class MainConsole
     Inherits System.Windows.Forms.Form
     ''' <summary>
-    ''' Sends one alert only when both readings meet their thresholds. Nothing is ever assigned as
-    ''' the result, so callers always get Nothing back.
+    ''' Sends one alert only when both readings meet their thresholds, and then returns True.
     ''' </summary>
     Public Function DoubleAndAlert(ByRef Recipient As String, ByRef EventStr1 As String,
                                        ByRef TmpVal1 As String,
@@ -48,7 +47,7 @@ Partial Friend Class MainConsole
             Case "Sensor3 Temperature"
                 Val1 = OutsideTemp3Val
             Case "Sensor3 Dew"
-                Val1 = OutsideTemp3Val
+                Val1 = OutsideDew3Val
             Case "Sensor3 Humidity"
                 Val1 = OutsideHumid3Val
             Case "Barometric Pressure"
@@ -103,7 +102,7 @@ Partial Friend Class MainConsole
             Case "Sensor3 Temperature"
                 Val2 = OutsideTemp3Val
             Case "Sensor3 Dew"
-                Val2 = OutsideTemp3Val
+                Val2 = OutsideDew3Val
             Case "Sensor3 Humidity"
                 Val2 = OutsideHumid3Val
             Case "Barometric Pressure"
@@ -136,6 +135,7 @@ Partial Friend Class MainConsole
         ' strings, and both conditions must hold before mailing.
         If Compare(CStr(Val1), TmpVal1, TmpOp1) = True And Compare(CStr(Val2), TmpVal2, TmpOp2) Then
             Sent = DoubleAndEMail(Recipient, EventStr1, CStr(Val1), TmpVal1, TmpOp1, EventStr2, CStr(Val2), TmpVal2, TmpOp2)
+            DoubleAndAlert = True
         Else
         End If
     End Function

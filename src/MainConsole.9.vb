@@ -54,7 +54,7 @@ Partial Friend Class MainConsole
             Case "Sensor3 Temperature"
                 Var1Val = OutsideTemp3Val
             Case "Sensor3 Dew"
-                Var1Val = OutsideTemp3Val
+                Var1Val = OutsideDew3Val
             Case "Sensor3 Humidity"
                 Var1Val = OutsideHumid3Val
             Case "Barometric Pressure"
@@ -104,7 +104,7 @@ Partial Friend Class MainConsole
             Case "Sensor3 Temperature"
                 Var2Val = OutsideTemp3Val
             Case "Sensor3 Dew"
-                Var2Val = OutsideTemp3Val
+                Var2Val = OutsideDew3Val
             Case "Sensor3 Humidity"
                 Var2Val = OutsideHumid3Val
             Case "Barometric Pressure"
@@ -154,7 +154,7 @@ Partial Friend Class MainConsole
             Case "Sensor3 Temperature"
                 Var3Val = OutsideTemp3Val
             Case "Sensor3 Dew"
-                Var3Val = OutsideTemp3Val
+                Var3Val = OutsideDew3Val
             Case "Sensor3 Humidity"
                 Var3Val = OutsideHumid3Val
             Case "Barometric Pressure"
@@ -183,6 +183,7 @@ Partial Friend Class MainConsole
         ' tested against TmpVal5 with TmpOp3.
         If Compare(CStr(Var1Val), TmpVal1, TmpOp1) And Compare(CStr(Var2Val), TmpVal2, TmpOp2) And Compare(CStr(Var3Val), TmpVal5, TmpOp3) Then
             Fired = TripleAndEMail(Recipient, EventStr1, CStr(Var1Val), TmpVal1, TmpOp1, EventStr2, CStr(Var2Val), TmpVal2, TmpOp2, EventStr3, CStr(Var3Val), TmpVal5, TmpOp3)
+            TripleAndAlert = True
         End If
 
     End Function
