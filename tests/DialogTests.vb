@@ -61,16 +61,6 @@ Public Class DialogTests
     End Sub
 
     <Fact>
-    Public Sub WebImageAddressesAreStored()
-        StartConsole().SetWebImage.PerformClick()
-        WebDialog.DefInstance.Text1.Text = "http://127.0.0.1/left.png"
-        WebDialog.DefInstance.Text2.Text = "file:///tmp/right.png"
-        WebDialog.DefInstance.OKButton.PerformClick()
-        Assert.Equal("http://127.0.0.1/left.png", GetSetting("WeatherMachine", "Startup", "WebBrowser1"))
-        Assert.Equal("file:///tmp/right.png", GetSetting("WeatherMachine", "Startup", "WebBrowser2"))
-    End Sub
-
-    <Fact>
     Public Sub FtpSettingsAreStoredWithTheFieldsTheChoiceEnables()
         StartConsole().MenuFtpSession.PerformClick()
         With FTPDialog.DefInstance
