@@ -260,29 +260,29 @@ Partial Class MainConsole
         Me.WindChill = New Label
         Me.MaxGust = New Label
         Me.WindMaxGustTimeDateLabel = New Label
-        Place(Me, Me.Frame3, 495, 5, 290, 225)
+        Place(Me, Me.Frame3, 495, 5, 270, 225)
         Place(Me.Frame3, Me.Picture1, 8, 18, 86, 90)
         Me.Picture1.BackgroundImageLayout = ImageLayout.Stretch
         Place(Me.Frame3, Me.Image1, 100, 22, 82, 80)
         Place(Me.Image1, Me.CompassDirection, 34, 33, 13, 15)
         Me.CompassDirection.BackColor = Color.Transparent
-        Place(Me.Frame3, Me.Picture2, 188, 22, 94, 80)
+        Place(Me.Frame3, Me.Picture2, 176, 22, 80, 80)
         Me.Picture2.BorderStyle = BorderStyle.FixedSingle
-        Place(Me.Picture2, Me.BeaufortLabel, 2, 2, 88, 74)
+        Place(Me.Picture2, Me.BeaufortLabel, 2, 2, 74, 74)
         Me.BeaufortLabel.TextAlign = ContentAlignment.MiddleCenter
-        Place(Me.Frame3, Me.Line1, 8, 112, 274, 2)
+        Place(Me.Frame3, Me.Line1, 8, 112, 254, 2)
         Me.Line1.BorderStyle = BorderStyle.FixedSingle
         Place(Me.Frame3, Me.Label1, 8, 118, 150, 17)
         Place(Me.Frame3, Me.GustLabel, 8, 136, 150, 17)
         Place(Me.Frame3, Me.Label3, 8, 154, 150, 17)
         Place(Me.Frame3, Me.Label7, 8, 172, 150, 17)
         Place(Me.Frame3, Me.Label11, 8, 190, 150, 17)
-        Place(Me.Frame3, Me.GustDirection, 160, 118, 122, 17)
-        Place(Me.Frame3, Me.GustSpeed, 160, 136, 122, 17)
-        Place(Me.Frame3, Me.AverageSpeed, 160, 154, 122, 17)
-        Place(Me.Frame3, Me.WindChill, 160, 172, 122, 17)
-        Place(Me.Frame3, Me.MaxGust, 160, 190, 122, 17)
-        Place(Me.Frame3, Me.WindMaxGustTimeDateLabel, 8, 206, 274, 16)
+        Place(Me.Frame3, Me.GustDirection, 160, 118, 102, 17)
+        Place(Me.Frame3, Me.GustSpeed, 160, 136, 102, 17)
+        Place(Me.Frame3, Me.AverageSpeed, 160, 154, 102, 17)
+        Place(Me.Frame3, Me.WindChill, 160, 172, 102, 17)
+        Place(Me.Frame3, Me.MaxGust, 160, 190, 102, 17)
+        Place(Me.Frame3, Me.WindMaxGustTimeDateLabel, 8, 206, 254, 16)
 
         'Rain and forecast
         Me.RainFrame = New GroupBox
@@ -292,17 +292,17 @@ Partial Class MainConsole
         Me.RainRate = New Label
         Me.RainYesterday = New Label
         Me.RainTotal = New Label
-        Place(Me, Me.RainFrame, 790, 5, 195, 110)
-        Place(Me.RainFrame, Me.Label10, 8, 20, 90, 18)
-        Place(Me.RainFrame, Me.Label12, 8, 42, 90, 18)
-        Place(Me.RainFrame, Me.TotalSince, 8, 64, 90, 18)
-        Place(Me.RainFrame, Me.RainRate, 100, 20, 90, 18)
-        Place(Me.RainFrame, Me.RainYesterday, 100, 42, 90, 18)
-        Place(Me.RainFrame, Me.RainTotal, 100, 64, 90, 18)
+        Place(Me, Me.RainFrame, 770, 5, 215, 110)
+        Place(Me.RainFrame, Me.Label10, 8, 20, 100, 18)
+        Place(Me.RainFrame, Me.Label12, 8, 42, 100, 18)
+        Place(Me.RainFrame, Me.TotalSince, 8, 64, 100, 18)
+        Place(Me.RainFrame, Me.RainRate, 110, 20, 100, 18)
+        Place(Me.RainFrame, Me.RainYesterday, 110, 42, 100, 18)
+        Place(Me.RainFrame, Me.RainTotal, 110, 64, 100, 18)
         Me.Frame4 = New GroupBox
         Me.Image6 = New PictureBox
-        Place(Me, Me.Frame4, 790, 120, 195, 110)
-        Place(Me.Frame4, Me.Image6, 8, 18, 179, 84)
+        Place(Me, Me.Frame4, 770, 120, 215, 110)
+        Place(Me.Frame4, Me.Image6, 8, 18, 199, 84)
         Me.Image6.SizeMode = PictureBoxSizeMode.Zoom
 
         'Temperature and wind charts, each with its web picture pane at the same place
