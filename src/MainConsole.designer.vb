@@ -75,6 +75,18 @@ Partial Class MainConsole
     End Sub
 
     ''' <summary>
+    ''' Lays out a frame of readings: a caption and its value on each of four rows, then the high/low
+    ''' button.
+    ''' </summary>
+    Private Shared Sub PlaceReadings(ByVal Frame As GroupBox, ByVal Captions() As Label, ByVal Values() As Label, ByVal Toggle As Button)
+        For Row As Integer = 0 To 3
+            Place(Frame, Captions(Row), 8, 20 + 22 * Row, 110, 18)
+            Place(Frame, Values(Row), 120, 20 + 22 * Row, 112, 18)
+        Next
+        Place(Frame, Toggle, 8, 112, 224, 26, "High / Low")
+    End Sub
+
+    ''' <summary>
     ''' Creates the console's controls. Captions that LoadResourceStrings sets at Load are left empty.
     ''' </summary>
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
@@ -130,15 +142,7 @@ Partial Class MainConsole
         Me.InsideHighLow = New Label
         Me.ChangeInsideLowHigh = New Button
         Place(Me, Me.Frame2, 5, 5, 240, 150)
-        Place(Me.Frame2, Me.Label14, 8, 20, 110, 18)
-        Place(Me.Frame2, Me.Label16, 8, 42, 110, 18)
-        Place(Me.Frame2, Me.Label15, 8, 64, 110, 18)
-        Place(Me.Frame2, Me.LabelInsideHighLow, 8, 86, 110, 18)
-        Place(Me.Frame2, Me.InsideTemp, 120, 20, 112, 18)
-        Place(Me.Frame2, Me.InsideDew, 120, 42, 112, 18)
-        Place(Me.Frame2, Me.InsideHumidity, 120, 64, 112, 18)
-        Place(Me.Frame2, Me.InsideHighLow, 120, 86, 112, 18)
-        Place(Me.Frame2, Me.ChangeInsideLowHigh, 8, 112, 224, 26, "High / Low")
+        PlaceReadings(Me.Frame2, {Me.Label14, Me.Label16, Me.Label15, Me.LabelInsideHighLow}, {Me.InsideTemp, Me.InsideDew, Me.InsideHumidity, Me.InsideHighLow}, Me.ChangeInsideLowHigh)
 
         'Outside readings, and the three extra sensors at the same place
         Me.OutsideFrame = New GroupBox
@@ -152,15 +156,7 @@ Partial Class MainConsole
         Me.OutsideHighLow = New Label
         Me.ChangeOutsideLowHigh = New Button
         Place(Me, Me.OutsideFrame, 250, 5, 240, 150)
-        Place(Me.OutsideFrame, Me.Label4, 8, 20, 110, 18)
-        Place(Me.OutsideFrame, Me.Label6, 8, 42, 110, 18)
-        Place(Me.OutsideFrame, Me.Label5, 8, 64, 110, 18)
-        Place(Me.OutsideFrame, Me.LabelOutsideHighLow, 8, 86, 110, 18)
-        Place(Me.OutsideFrame, Me.OutsideTemp, 120, 20, 112, 18)
-        Place(Me.OutsideFrame, Me.OutsideDew, 120, 42, 112, 18)
-        Place(Me.OutsideFrame, Me.OutsideHumidity, 120, 64, 112, 18)
-        Place(Me.OutsideFrame, Me.OutsideHighLow, 120, 86, 112, 18)
-        Place(Me.OutsideFrame, Me.ChangeOutsideLowHigh, 8, 112, 224, 26, "High / Low")
+        PlaceReadings(Me.OutsideFrame, {Me.Label4, Me.Label6, Me.Label5, Me.LabelOutsideHighLow}, {Me.OutsideTemp, Me.OutsideDew, Me.OutsideHumidity, Me.OutsideHighLow}, Me.ChangeOutsideLowHigh)
         Me.Sens1Frame = New GroupBox
         Me.Label25 = New Label
         Me.Label27 = New Label
@@ -172,15 +168,7 @@ Partial Class MainConsole
         Me.Sens1HighLow = New Label
         Me.Sens1HighLowButton = New Button
         Place(Me, Me.Sens1Frame, 250, 5, 240, 150)
-        Place(Me.Sens1Frame, Me.Label25, 8, 20, 110, 18)
-        Place(Me.Sens1Frame, Me.Label27, 8, 42, 110, 18)
-        Place(Me.Sens1Frame, Me.Label26, 8, 64, 110, 18)
-        Place(Me.Sens1Frame, Me.Sens1HighLowLabel, 8, 86, 110, 18)
-        Place(Me.Sens1Frame, Me.Sens1Temp, 120, 20, 112, 18)
-        Place(Me.Sens1Frame, Me.Sens1Dew, 120, 42, 112, 18)
-        Place(Me.Sens1Frame, Me.Sens1Hum, 120, 64, 112, 18)
-        Place(Me.Sens1Frame, Me.Sens1HighLow, 120, 86, 112, 18)
-        Place(Me.Sens1Frame, Me.Sens1HighLowButton, 8, 112, 224, 26, "High / Low")
+        PlaceReadings(Me.Sens1Frame, {Me.Label25, Me.Label27, Me.Label26, Me.Sens1HighLowLabel}, {Me.Sens1Temp, Me.Sens1Dew, Me.Sens1Hum, Me.Sens1HighLow}, Me.Sens1HighLowButton)
         Me.Sens1Frame.Visible = False
         Me.Sens2Frame = New GroupBox
         Me.Label21 = New Label
@@ -193,15 +181,7 @@ Partial Class MainConsole
         Me.Sens2HighLow = New Label
         Me.Sens2HighLowButton = New Button
         Place(Me, Me.Sens2Frame, 250, 5, 240, 150)
-        Place(Me.Sens2Frame, Me.Label21, 8, 20, 110, 18)
-        Place(Me.Sens2Frame, Me.Label13, 8, 42, 110, 18)
-        Place(Me.Sens2Frame, Me.Label17, 8, 64, 110, 18)
-        Place(Me.Sens2Frame, Me.Sens2HighLowLabel, 8, 86, 110, 18)
-        Place(Me.Sens2Frame, Me.Sens2Temp, 120, 20, 112, 18)
-        Place(Me.Sens2Frame, Me.Sens2Dew, 120, 42, 112, 18)
-        Place(Me.Sens2Frame, Me.Sens2Hum, 120, 64, 112, 18)
-        Place(Me.Sens2Frame, Me.Sens2HighLow, 120, 86, 112, 18)
-        Place(Me.Sens2Frame, Me.Sens2HighLowButton, 8, 112, 224, 26, "High / Low")
+        PlaceReadings(Me.Sens2Frame, {Me.Label21, Me.Label13, Me.Label17, Me.Sens2HighLowLabel}, {Me.Sens2Temp, Me.Sens2Dew, Me.Sens2Hum, Me.Sens2HighLow}, Me.Sens2HighLowButton)
         Me.Sens2Frame.Visible = False
         Me.Sens3Frame = New GroupBox
         Me.Label31 = New Label
@@ -214,15 +194,7 @@ Partial Class MainConsole
         Me.Sens3HighLow = New Label
         Me.Sens3HighLowButton = New Button
         Place(Me, Me.Sens3Frame, 250, 5, 240, 150)
-        Place(Me.Sens3Frame, Me.Label31, 8, 20, 110, 18)
-        Place(Me.Sens3Frame, Me.Label33, 8, 42, 110, 18)
-        Place(Me.Sens3Frame, Me.Label32, 8, 64, 110, 18)
-        Place(Me.Sens3Frame, Me.Sens3HighLowLabel, 8, 86, 110, 18)
-        Place(Me.Sens3Frame, Me.Sens3Temp, 120, 20, 112, 18)
-        Place(Me.Sens3Frame, Me.Sens3Dew, 120, 42, 112, 18)
-        Place(Me.Sens3Frame, Me.Sens3Hum, 120, 64, 112, 18)
-        Place(Me.Sens3Frame, Me.Sens3HighLow, 120, 86, 112, 18)
-        Place(Me.Sens3Frame, Me.Sens3HighLowButton, 8, 112, 224, 26, "High / Low")
+        PlaceReadings(Me.Sens3Frame, {Me.Label31, Me.Label33, Me.Label32, Me.Sens3HighLowLabel}, {Me.Sens3Temp, Me.Sens3Dew, Me.Sens3Hum, Me.Sens3HighLow}, Me.Sens3HighLowButton)
         Me.Sens3Frame.Visible = False
         Me.ChangeSensorView = New Button
         Place(Me, Me.ChangeSensorView, 250, 160, 240, 24, "Next sensor")
