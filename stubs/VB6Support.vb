@@ -13,8 +13,11 @@ Namespace Microsoft.VisualBasic.Compatibility.VB6
 
     Public Module Support
 
+        Private ReadOnly Managers As New Collections.Generic.Dictionary(Of Assembly, ResourceManager)
+
         Private Function Resources(ByVal Caller As Assembly) As ResourceManager
-            Return New ResourceManager(Caller.GetName().Name & ".Resources", Caller)
+            If Not Managers.ContainsKey(Caller) Then Managers(Caller) = New ResourceManager(Caller.GetName().Name & ".Resources", Caller)
+            Return Managers(Caller)
         End Function
 
         <MethodImpl(MethodImplOptions.NoInlining)>
