@@ -474,7 +474,7 @@ SendDataToFTPSiteERR:
         If PlayBackTimer.Enabled = False Then
             ' The replay position restarts at 0 on every new replay.
             Location_Renamed = 0
-            FileOpen(3, "diary.txt", OpenMode.Input)
+            FileOpen(3, "diary.txt", OpenMode.Binary)
             PlayBackTimer.Enabled = True
             ' Windows Forms timers cannot tick faster than the system timer resolution, so 1 ms
             ' means as fast as the timer allows.

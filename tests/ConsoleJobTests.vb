@@ -55,7 +55,7 @@ Public Class ConsoleJobTests
 
     <Fact>
     Public Sub PlaybackPictureReplaysTheDiary()
-        IO.File.WriteAllText("diary.txt", Frame("03 00 15 02 65 14 00") & Frame("05 00 35 02 40 09 DA C0 00 80 00"))
+        IO.File.WriteAllBytes("diary.txt", Bytes(Frame("03 00 15 02 65 14 00") & Frame("05 00 35 02 40 09 DA C0 00 80 00")))
         Dim Console As MainConsole = StartConsole()
         Click(Console.Image7)
         PumpUntil(Function() Not Console.PlayBackTimer.Enabled)
