@@ -429,9 +429,12 @@ End Sub
         End If
         Dim S As String
         S = Command()
-        ' A command line of "min" in any letter case starts the console minimized. Together with
-        ' the resize handler, this also removes it from the taskbar.
+        ' A command line of "min" in any letter case starts the console minimized and off the
+        ' taskbar. It leaves the taskbar before it is shown: Mono recreates the window for that
+        ' (OnLoad then minimizes the new one), and a window recreated once minimized may come up
+        ' restored.
         If UCase(Command()) = "MIN" Then
+            Me.ShowInTaskbar = False
             Me.WindowState = System.Windows.Forms.FormWindowState.Minimized
         End If
 

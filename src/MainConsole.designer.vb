@@ -125,6 +125,9 @@ Partial Class MainConsole
         Me.ContextExitMenu = New MenuItem("Exit")
         Me.ContextMenu1 = New ContextMenu(New MenuItem() {Me.ContextRestoreMenu, Me.ContextExitMenu})
         Me.NotifyIcon1 = New NotifyIcon(Me.components)
+        ' Mono's NotifyIcon leaves the container it is given empty. Left out of components, the icon
+        ' is not disposed with the console, and its finalizer hangs the program at exit.
+        Me.components.Add(Me.NotifyIcon1)
         Me.NotifyIcon1.ContextMenu = Me.ContextMenu1
         Me.NotifyIcon1.Icon = CType(resources.GetObject("NotifyIcon1.Icon"), System.Drawing.Icon)
         Me.NotifyIcon1.Text = "WMR-918/968 Weather Machine"

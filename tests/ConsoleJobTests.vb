@@ -75,9 +75,40 @@ Public Class ConsoleJobTests
         Assert.True(Console.ShowInTaskbar)
         Console.ContextExitMenu.PerformClick()
         Assert.True(Console.IsDisposed)
+        Assert.Null(Console.NotifyIcon1.Icon)
         Console = StartConsole()
         Console.MenuExit.PerformClick()
         Assert.True(Console.IsDisposed)
     End Sub
+
+    <Fact>
+    Public Sub MinOnTheCommandLineStartsMinimizedAndOffTheTaskbar()
+        Dim State As String = ""
+        Using Program As Process = Process.Start(New ProcessStartInfo("mono", """" & IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WeatherMachine.exe") & """ min") With {.UseShellExecute = False})
+            Try
+                Dim Watch As Stopwatch = Stopwatch.StartNew()
+                Do Until State.Contains("Iconic") OrElse Watch.Elapsed.TotalSeconds > 15
+                    Threading.Thread.Sleep(500)
+                    State = WindowState()
+                Loop
+                Threading.Thread.Sleep(2000)
+                State = WindowState()
+            Finally
+                Program.Kill()
+            End Try
+        End Using
+        Assert.Contains("window state: Iconic", State)
+        Assert.Contains("_NET_WM_STATE_SKIP_TASKBAR", State)
+    End Sub
+
+    ''' <summary>
+    ''' The window manager's state of the console's window, as xprop prints it.
+    ''' </summary>
+    Private Shared Function WindowState() As String
+        Using Xprop As Process = Process.Start(New ProcessStartInfo("xprop", "-name ""WMR-918/968 Weather Machine"" WM_STATE _NET_WM_STATE") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            WindowState = Xprop.StandardOutput.ReadToEnd()
+            Xprop.WaitForExit()
+        End Using
+    End Function
 
 End Class

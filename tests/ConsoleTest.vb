@@ -104,6 +104,8 @@ Public MustInherit Class ConsoleTest
         For Each Open As Form In Application.OpenForms.Cast(Of Form)().Concat(Started).ToList()
             Open.Dispose()
         Next
+        ' Sends the X server what the disposed windows left to do, so that none stays on screen.
+        Application.DoEvents()
         IO.Directory.SetCurrentDirectory(IO.Path.GetTempPath())
     End Sub
 
