@@ -487,8 +487,8 @@ Exception_Handler:
         ErrorString = "Unexpected error #" & Err.Number
         ErrorString = ErrorString & " occurred: " & Err.Description
         MsgBox(ErrorString, MsgBoxStyle.Critical)
-        ' Resume runs the failing statement again after the message.
-        Resume
+        ' Resume Next skips the failed statement after the message, as for the errors above.
+        Resume Next
 	End Sub
 	Private Sub MainConsole_Closed(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles Me.Closed
 

@@ -73,14 +73,15 @@ Public MustInherit Class ConsoleTest
     End Sub
 
     ''' <summary>
-    ''' Runs Action and gives back the text of the message box that it shows, which is closed.
+    ''' Runs Action and gives back the text of the message box that it shows, which is closed; the
+    ''' texts of several boxes, one a line.
     ''' </summary>
     Friend Shared Function MessageOf(ByVal Action As Action) As String
         Dim Text As String = Nothing
         Using Watch As New Timer With {.Interval = 50, .Enabled = True}
             AddHandler Watch.Tick, Sub()
                                        For Each Box As Form In Application.OpenForms.Cast(Of Form)().Where(Function(Open) Open.GetType().Name = "MessageBoxForm").ToList()
-                                           Text = CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
+                                           Text = If(Text Is Nothing, "", Text & vbLf) & CStr(Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(Box))
                                            Box.Close()
                                        Next
                                    End Sub

@@ -53,4 +53,15 @@ Public Class SerialTests
         Assert.Equal("The COM port number 7 is unavailable.", MessageOf(Sub() StartConsole()))
     End Sub
 
+    <Fact>
+    Public Sub UnexpectedPortErrorAtStartIsShownOnceAndTheStartGoesOn()
+        SaveSetting("WeatherMachine", "Startup", "CommPort", "40000")
+        ' A start that tries the port number again gets a good one after a second.
+        Using Mend As New Timer With {.Interval = 1000, .Enabled = True}
+            AddHandler Mend.Tick, Sub() SaveSetting("WeatherMachine", "Startup", "CommPort", "1")
+            Assert.Equal("Unexpected error #6 occurred: Arithmetic operation resulted in an overflow.", MessageOf(Sub() StartConsole()))
+        End Using
+        Assert.Equal("0 - No discomfort", MainConsole.DefInstance.HumidexInside.Text)
+    End Sub
+
 End Class
