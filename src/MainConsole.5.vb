@@ -17,8 +17,8 @@ Partial Friend Class MainConsole
                 If ByteStr <> "" Then 'Disregard empty strings. Something was wrong w/data. Start again w/byte 255.
                     tempint = Len(ByteStr)
                     ' ByteStr holds three characters per byte, as in "0A ", so character 2 is the
-                    ' low hex digit of the first byte after the 255. With Option Strict Off the
-                    ' string is compared as a number against each Case.
+                    ' low hex digit of the first byte after the 255. Each Case value is compared
+                    ' as a string, so a digit from A to F selects no Case.
                     Select Case Mid(ByteStr, 2, 1)
                         Case 0  ' Anemometer Data
                             ' Lengths count three characters per byte: 27 is 9 bytes, 42 is 14, 21

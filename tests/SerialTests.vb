@@ -23,12 +23,14 @@ Public Class SerialTests
     End Sub
 
     <Fact>
-    Public Sub FrameOfTheWrongLengthChangesNoReading()
+    Public Sub FrameOfTheWrongLengthOrOfAnotherTypeChangesNoReading()
         Dim Console As MainConsole = StartConsole()
         Console.ProcessByteString(Frame(Outside & " 00") & Frame("00 00 45 32 05 27 00 08"))
         Assert.Null(InitializeVars.OutsideTempVal)
         Assert.Equal(0, InitializeVars.WindGustVal)
         Assert.Equal("", Console.OutsideTemp.Text)
+        Console.ProcessByteString(Frame("0A 00 45 32 05 27 00 08 00") & Frame("02 0C 82 01 55 08 00") & Frame("04 0A 75 01 00 00 00") & Frame(Outside))
+        Assert.Equal({"70.7°F", "", ""}, {Console.OutsideTemp.Text, Console.Sens1Temp.Text, Console.GustSpeed.Text})
     End Sub
 
     <Fact>
