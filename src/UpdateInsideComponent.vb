@@ -65,7 +65,7 @@ Module UpdateInsideComponent
             InitializeVars.BaroarrDataConvert(24, 1) = InitializeVars.BaroCurrentValConvert
             ' The hourly check above compares Now against this timestamp, so it sets when the next
             ' shift happens.
-            InitializeVars.TimeBaroarrData(24) = CDate("#" & Month(Today) & "/" & Microsoft.VisualBasic.DateAndTime.Day(Today) & "/" & CStr(Year(Today)) & " " & Hour(TimeOfDay) & ":" & Minute(TimeOfDay) & ":" & Second(TimeOfDay) & "#")
+            InitializeVars.TimeBaroarrData(24) = New Date(Year(Today), Month(Today), Microsoft.VisualBasic.DateAndTime.Day(Today), Hour(TimeOfDay), Minute(TimeOfDay), Second(TimeOfDay))
 
             ' The chart is redrawn only when a shift happened, not on every reading.
             UpdateBaroChart()

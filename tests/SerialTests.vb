@@ -34,6 +34,20 @@ Public Class SerialTests
     End Sub
 
     <Fact>
+    Public Sub DayFirstLocaleReadsTheRainResetDayAndTimesTheBarometer()
+        Dim Console As MainConsole = StartConsole()
+        Dim Culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("fr-FR")
+        Try
+            Console.ProcessByteString(Frame(Rain) & Frame(Inside918) & Frame(Inside918))
+            Assert.EndsWith(" 15/12/2026", Console.RainFrame.Text)
+            Assert.InRange(CDate(InitializeVars.TimeBaroarrData(24)), Now.AddMinutes(-1), Now)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ComPortDialogReopensThePortOrSaysItIsUnavailable()
         IO.File.WriteAllBytes("com2", Bytes(Frame(Outside)))
         Environment.SetEnvironmentVariable("WEATHERMACHINE_COM2", IO.Path.Combine(Folder, "com2"))
