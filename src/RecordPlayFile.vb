@@ -8,10 +8,10 @@ Module RecordPlayFile
         FileOpen(1, "Test.txt", OpenMode.Binary)
         Dim LenActiveFile As Integer = CInt(LOF(1))
         While TotalChar <> CInt(LOF(1))
-            SerDataString = InputString(1, 100)
+            SerDataString = InputString(1, Math.Min(100, CInt(LOF(1)) - TotalChar))
             TotalChar = CInt(Loc(1))
-            ' A 100-character block whose first character is 255 is skipped whole; any other block
-            ' is extended to the next 255.
+            ' A block of 100 characters, or of what is left, whose first character is 255 is
+            ' skipped whole; any other block is extended to the next 255.
             If Asc(SerDataString) <> 255 Then
                 Dim datavalue As String
                 datavalue = SerDataString

@@ -65,6 +65,14 @@ Public Class ConsoleJobTests
     End Sub
 
     <Fact>
+    Public Sub PlaybackFileReplaysItsLastShortBlock()
+        IO.File.WriteAllBytes("Test.txt", Bytes(Mid(Frame("02 01 82 01 55 08"), 3)))
+        Dim Console As MainConsole = StartConsole()
+        Assert.Null(MessageOf(Sub() RecordPlayFile.ReadPlayBackFile("")))
+        Assert.EndsWith("°F", Console.Sens1Temp.Text)
+    End Sub
+
+    <Fact>
     Public Sub MinimizedConsoleLeavesTheTaskbarAndTheTrayRestoresIt()
         Dim Console As MainConsole = StartConsole()
         Console.WindowState = FormWindowState.Minimized
