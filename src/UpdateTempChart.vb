@@ -20,8 +20,7 @@ Module UpdateTempChart
 		Dim qdsdatahigh As Boolean
 		Dim qdsdatalow As Boolean
 		For rowcount = 0 To 199 Step 1 'Get the Y axis range dimensions
-			' Here only column 2 (outside) can lower the floor, and only column 1 (inside) can
-			' raise the ceiling.
+			' Both columns, inside (1) and outside (2), can lower the floor and raise the ceiling.
 			qdsdata = Not IsDBNull(InitializeVars.TemparrDataConvert(rowcount, 2))
 			If qdsdata = True Then
 				qdsdatahigh = InitializeVars.TemparrDataConvert(rowcount, 2) < highyrange
@@ -36,6 +35,20 @@ Module UpdateTempChart
 					lowyrange = InitializeVars.TemparrDataConvert(rowcount, 1)
 				End If
 			End If
+			qdsdata = Not IsDBNull(InitializeVars.TemparrDataConvert(rowcount, 2))
+			If qdsdata = True Then
+				qdsdatalow = InitializeVars.TemparrDataConvert(rowcount, 2) > lowyrange
+				If qdsdatalow = True Then
+					lowyrange = InitializeVars.TemparrDataConvert(rowcount, 2)
+				End If
+			End If
+			qdsdata = Not IsDBNull(InitializeVars.TemparrDataConvert(rowcount, 1))
+			If qdsdata = True Then
+				qdsdatahigh = InitializeVars.TemparrDataConvert(rowcount, 1) < highyrange
+				If qdsdatahigh = True Then
+					highyrange = InitializeVars.TemparrDataConvert(rowcount, 1)
+				End If
+			End If
 		Next rowcount
 		
 		Dim LCht As MSChart20Lib.ValueScale
@@ -43,11 +56,15 @@ Module UpdateTempChart
 			LCht = .Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY).ValueScale
 		End With
 		With LCht
-			.Auto = False
-			' Rounded one percent padding. A ceiling of 72.4 gives 73.124, shown as 73. A floor of
-			' 20 gives 19.8, shown as 20.
-			.Maximum = System.Math.Round(lowyrange + (lowyrange * 0.01), 0)
-			.Minimum = System.Math.Round(highyrange - (highyrange * 0.01), 0)
+			' With no reading at all the start values stand, the wrong way round, and the range is
+			' left as it is.
+			If lowyrange >= highyrange Then
+				.Auto = False
+				' One percent padding, rounded outward. A ceiling of 72.4 gives 73.124, shown as 74.
+				' A floor of 20 gives 19.8, shown as 19.
+				.Maximum = System.Math.Ceiling(lowyrange + (lowyrange * 0.01))
+				.Minimum = System.Math.Floor(highyrange - (highyrange * 0.01))
+			End If
 			.MajorDivision = 5
 		End With
 		LCht = Nothing
@@ -139,8 +156,8 @@ Module UpdateTempChart
 		End With
 		With LCht
 			.Auto = False
-			.Maximum = System.Math.Round(lowyrange + (lowyrange * 0.01), 0)
-			.Minimum = System.Math.Round(highyrange - (highyrange * 0.01), 0)
+			.Maximum = System.Math.Ceiling(lowyrange + (lowyrange * 0.01))
+			.Minimum = System.Math.Floor(highyrange - (highyrange * 0.01))
 		End With
 		LCht = Nothing
         '***Graphing Section End***

@@ -39,14 +39,28 @@ Public Class ChartTests
         Dim Console As MainConsole = StartConsole()
         Tick(Console.Timer1)
         Assert.True(IsDBNull(CType(Console.MSChart2.ChartData, Object(,))(199, 2)))
-        Console.ProcessByteString(Frame(Outside) & Frame(Inside918))
+        Console.ProcessByteString(Frame("03 00 62 80 65 14 00") & Frame(Inside918))
         Tick(Console.Timer1)
         Dim Rows As Object(,) = CType(Console.MSChart2.ChartData, Object(,))
-        Assert.Equal({74.3, 70.7}, {CDbl(Rows(199, 2)), CDbl(Rows(199, 3))})
+        Assert.Equal({74.3, 20.8}, {CDbl(Rows(199, 2)), CDbl(Rows(199, 3))})
         Assert.Equal("Temperatures since " & CStr(InitializeVars.TimearrData(199, 1)), Console.Frame6.Text)
         With Console.MSChart2.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY).ValueScale
-            Assert.Equal({70.0, 75.0}, {.Minimum, .Maximum})
+            Assert.Equal({20.0, 76.0}, {.Minimum, .Maximum})
         End With
+    End Sub
+
+    <Fact>
+    Public Sub UnitsDialogScalesTheTemperatureAxisToBothColumns()
+        Dim Console As MainConsole = StartConsole()
+        Dim Scale As MSChart20Lib.ValueScale = Console.MSChart2.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY).ValueScale
+        Console.MenuFarenheit.PerformClick()
+        MeasureStandard.DefInstance.OKButton.PerformClick()
+        Assert.True(Scale.Auto)
+        Console.ProcessByteString(Frame(Outside) & Frame("05 00 50 01 40 09 DA C0 00 80 00"))
+        Tick(Console.Timer1)
+        Console.MenuFarenheit.PerformClick()
+        MeasureStandard.DefInstance.OKButton.PerformClick()
+        Assert.Equal({58.0, 72.0}, {Scale.Minimum, Scale.Maximum})
     End Sub
 
 End Class
