@@ -336,9 +336,9 @@ Module ConvertDataSet
             BaroCurrentValConvert = Math.Round((BaroCurrentVal * 0.02953), 1)
             BaroSeaValConvert = Math.Round((BaroSeaVal * 0.02953), 1)
         ElseIf PressureSettingString = "mmHg" Then
-            ' For example, 1013 gives 762.0.
-            BaroCurrentValConvert = Math.Round((BaroCurrentVal * 0.75218), 1)
-            BaroSeaValConvert = Math.Round((BaroSeaVal * 0.75218), 1)
+            ' For example, 1013 gives 759.8.
+            BaroCurrentValConvert = Math.Round((BaroCurrentVal * 0.75006), 1)
+            BaroSeaValConvert = Math.Round((BaroSeaVal * 0.75006), 1)
         End If
     End Function
     ''' <summary>
@@ -457,7 +457,7 @@ Module ConvertDataSet
         ElseIf BaroSettingString = "mmHg" Then
             For loopctr1 = 0 To 24
                 If Not IsDBNull(BaroarrData(loopctr1, 1)) Then
-                    BaroarrDataConvert(loopctr1, 1) = Math.Round((0.75218 * BaroarrData(loopctr1, 1)), 1)
+                    BaroarrDataConvert(loopctr1, 1) = Math.Round((0.75006 * BaroarrData(loopctr1, 1)), 1)
                 End If
             Next
         End If

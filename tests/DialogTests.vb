@@ -44,6 +44,11 @@ Public Class DialogTests
         Assert.Equal("12 mm/hr", Console.RainRate.Text)
         Assert.Equal("29.9inHg", Console.BaroPressure.Text)
         Assert.Equal(21, Console.MSChart1.Plot.Axis(MSChart20Lib.VtChAxisId.VtChAxisIdY2).ValueScale.Maximum)
+        Console.MenuFarenheit.PerformClick()
+        MeasureStandard.DefInstance.mmHg.Checked = True
+        MeasureStandard.DefInstance.OKButton.PerformClick()
+        Assert.Equal("759.8mmHg", Console.BaroPressure.Text)
+        Assert.Equal(759.8, CDbl(CType(Console.MSChart3.ChartData, Object(,))(24, 1)))
     End Sub
 
     <Fact>
