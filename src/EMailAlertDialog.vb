@@ -236,7 +236,7 @@ Friend Class EmailAlertDialog
 	End Sub
 	
 	Sub ReadEMailAlert1()
-		If GetSetting("WeatherMachine", "EMailAlert1", "Event", "") = "" Then Exit Sub
+		If GetSetting("WeatherMachine", "EMailAlert1", "Event", "") = "" Or GetSetting("WeatherMachine", "EMailAlert1", "Status", "") = "Empty" Then Exit Sub
 		Combo1.Text = GetSetting("WeatherMachine", "EMailAlert1", "Event", "")
 		If GetSetting("WeatherMachine", "EMailAlert1", "GLE", "") = ">" Then
 			GreaterOption1.Checked = True

@@ -113,6 +113,13 @@ Public Class DialogTests
         Assert.Equal({"Inside Humidity", "<", "50", "me@localhost", "False", "Or"}, {"Event", "GLE", "Value", "SendTo", "Once", "AndOr"}.Select(Function(Key) GetSetting("WeatherMachine", "EMailAlert2", Key)))
         Assert.Equal({"Wind Speed", "=", "3", "you@localhost", "True", "On"}, {"Event", "GLE", "Value", "SendTo", "Once", "Status"}.Select(Function(Key) GetSetting("WeatherMachine", "EMailAlert3", Key)))
         Assert.Equal("On", Console.AlertStatus.Text)
+        Console.EMailAlertMenu.PerformClick()
+        EmailAlertDialog.DefInstance.Combo1.Text = ""
+        EmailAlertDialog.DefInstance.OKButton.PerformClick()
+        Console.EMailAlertMenu.PerformClick()
+        Assert.Equal("", EmailAlertDialog.DefInstance.Combo1.Text)
+        EmailAlertDialog.DefInstance.OKButton.PerformClick()
+        Assert.Equal("Empty", GetSetting("WeatherMachine", "EMailAlert1", "Status"))
     End Sub
 
     <Fact>
