@@ -57,7 +57,7 @@ Friend Class FTPDialog
             GetDataFromUserTextBox.Enabled = True
             GetDataFromUserTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "GetDataUser", "")
             GetDataFromPasswordTextBox.Enabled = True
-            GetDataFromPasswordTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "GetDataPassword", "")
+            GetDataFromPasswordTextBox.Text = GetFTPPassword("GetDataPassword")
         End If
         If GetSetting("WeatherMachine", "FTPSession", "SaveData", "") = "Yes" Then
             SaveDataToCheckBox.CheckState = System.Windows.Forms.CheckState.Checked
@@ -68,7 +68,7 @@ Friend Class FTPDialog
             SendDataToUserTextBox.Enabled = True
             SendDataToUserTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "SaveDataUser", "")
             SendDataToPasswordTextBox.Enabled = True
-            SendDataToPasswordTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "SaveDataPassword", "")
+            SendDataToPasswordTextBox.Text = GetFTPPassword("SaveDataPassword")
         Else
             SaveDataToCheckBox.CheckState = System.Windows.Forms.CheckState.Unchecked
             SendDataToLocationTextBox.Enabled = False
@@ -94,7 +94,7 @@ Friend Class FTPDialog
             GetDataFromUserTextBox.Enabled = True
 			GetDataFromUserTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "GetDataUser", "")
 			GetDataFromPasswordTextBox.Enabled = True
-			GetDataFromPasswordTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "GetDataPassword", "")
+			GetDataFromPasswordTextBox.Text = GetFTPPassword("GetDataPassword")
 		End If
 		
 	End Sub
@@ -106,7 +106,7 @@ Friend Class FTPDialog
             SaveSetting("WeatherMachine", "FTPSession", "GetDataFTPLocation", GetDataFromLocationTextBox.Text)
             SaveSetting("WeatherMachine", "FTPSession", "GetDataFTPDIRLocation", GetDataFromDIRLocationTextBox.Text)
 			SaveSetting("WeatherMachine", "FTPSession", "GetDataUser", GetDataFromUserTextBox.Text)
-			SaveSetting("WeatherMachine", "FTPSession", "GetDataPassword", GetDataFromPasswordTextBox.Text)
+			SaveFTPPassword("GetDataPassword", GetDataFromPasswordTextBox.Text)
 		Else
 			SaveSetting("WeatherMachine", "FTPSession", "GetDataFromWMR", "Yes")
 		End If
@@ -116,7 +116,7 @@ Friend Class FTPDialog
             SaveSetting("WeatherMachine", "FTPSession", "SaveDataFTPLocation", SendDataToLocationTextBox.Text)
             SaveSetting("WeatherMachine", "FTPSession", "SaveDataFTPDIRLocation", SendDataToDIRLocationTextBox.Text)
 			SaveSetting("WeatherMachine", "FTPSession", "SaveDataUser", SendDataToUserTextBox.Text)
-			SaveSetting("WeatherMachine", "FTPSession", "SaveDataPassword", SendDataToPasswordTextBox.Text)
+			SaveFTPPassword("SaveDataPassword", SendDataToPasswordTextBox.Text)
 		Else
 			SaveSetting("WeatherMachine", "FTPSession", "SaveData", "No")
 		End If
@@ -133,7 +133,7 @@ Friend Class FTPDialog
             SendDataToUserTextBox.Enabled = True
             SendDataToUserTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "SaveDataUser", "")
             SendDataToPasswordTextBox.Enabled = True
-            SendDataToPasswordTextBox.Text = GetSetting("WeatherMachine", "FTPSession", "SaveDataPassword", "")
+            SendDataToPasswordTextBox.Text = GetFTPPassword("SaveDataPassword")
         Else
             SendDataToLocationTextBox.Enabled = False
             SendDataToLocationTextBox.Text = ""

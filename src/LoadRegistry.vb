@@ -194,4 +194,26 @@ Module LoadRegistry
 
 	End Sub
 
+	''' <summary>
+	''' Stores an FTP password under Key, encrypted for the current user.
+	''' </summary>
+	Sub SaveFTPPassword(ByVal Key As String, ByVal Password As String)
+		SaveSetting("WeatherMachine", "FTPSession", Key, Convert.ToBase64String(System.Security.Cryptography.ProtectedData.Protect(System.Text.Encoding.UTF8.GetBytes(Password), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser)))
+	End Sub
+
+	''' <summary>
+	''' Reads the FTP password that SaveFTPPassword stored under Key. An empty one, or one stored
+	''' before in plain text, reads as it stands.
+	''' </summary>
+	Function GetFTPPassword(ByVal Key As String) As String
+		Dim Stored As String = GetSetting("WeatherMachine", "FTPSession", Key, "")
+		Try
+			Return System.Text.Encoding.UTF8.GetString(System.Security.Cryptography.ProtectedData.Unprotect(Convert.FromBase64String(Stored), Nothing, System.Security.Cryptography.DataProtectionScope.CurrentUser))
+		Catch ex As FormatException
+			Return Stored
+		Catch ex As System.Security.Cryptography.CryptographicException
+			Return Stored
+		End Try
+	End Function
+
 End Module

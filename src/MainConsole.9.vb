@@ -227,7 +227,7 @@ getftpfile:
         InetGet.Protocol = ProtocolConstants.icFTP
         InetGet.URL = GetSetting("WeatherMachine", "FTPSession", "GetDataFTPLocation", "")
         InetGet.UserName = GetSetting("WeatherMachine", "FTPSession", "GetDataUser", "")
-        InetGet.Password = GetSetting("WeatherMachine", "FTPSession", "GetDataPassword", "")
+        InetGet.Password = GetFTPPassword("GetDataPassword")
         ' The directory setting is joined straight onto the file name, so it must end with a
         ' separator: "/data/" gives "Get /data/ftpsave.txt ftpsave.txt", but "/data" gives
         ' "/dataftpsave.txt".
@@ -339,7 +339,7 @@ GetDataFromFTPSiteERR:
         InetSend.Protocol = ProtocolConstants.icFTP
         InetSend.URL = GetSetting("WeatherMachine", "FTPSession", "SaveDataFTPLocation", "")
         InetSend.UserName = GetSetting("WeatherMachine", "FTPSession", "SaveDataUser", "")
-        InetSend.Password = GetSetting("WeatherMachine", "FTPSession", "SaveDataPassword", "")
+        InetSend.Password = GetFTPPassword("SaveDataPassword")
         InetSend.RequestTimeout = 60
         ' The same joining applies here, so "/data/" sends save.txt to "/data/ftpsave.txt". This
         ' is the remote name GetDataFromFTPSite fetches, so the Save and Get directory settings

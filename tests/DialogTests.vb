@@ -82,8 +82,11 @@ Public Class DialogTests
             .SendDataToPasswordTextBox.Text = "secret"
             .OKButton.PerformClick()
         End With
-        Assert.Equal({"No", "127.0.0.1:2121", "data/", "weather", "Yes", "127.0.0.1:2121", "secret"},
-                     {"GetDataFromWMR", "GetDataFTPLocation", "GetDataFTPDIRLocation", "GetDataUser", "SaveData", "SaveDataFTPLocation", "SaveDataPassword"}.Select(Function(Key) GetSetting("WeatherMachine", "FTPSession", Key)))
+        Assert.Equal({"No", "127.0.0.1:2121", "data/", "weather", "Yes", "127.0.0.1:2121"},
+                     {"GetDataFromWMR", "GetDataFTPLocation", "GetDataFTPDIRLocation", "GetDataUser", "SaveData", "SaveDataFTPLocation"}.Select(Function(Key) GetSetting("WeatherMachine", "FTPSession", Key)))
+        Assert.DoesNotContain("secret", GetSetting("WeatherMachine", "FTPSession", "SaveDataPassword"))
+        MainConsole.DefInstance.MenuFtpSession.PerformClick()
+        Assert.Equal({"", "secret"}, {FTPDialog.DefInstance.GetDataFromPasswordTextBox.Text, FTPDialog.DefInstance.SendDataToPasswordTextBox.Text})
     End Sub
 
     <Fact>

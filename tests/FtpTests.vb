@@ -30,7 +30,7 @@ Public Class FtpTests
             SaveSetting("WeatherMachine", "FTPSession", Direction & "FTPLocation", Address)
             SaveSetting("WeatherMachine", "FTPSession", Direction & "FTPDIRLocation", "data/")
             SaveSetting("WeatherMachine", "FTPSession", Direction & "User", "weather")
-            SaveSetting("WeatherMachine", "FTPSession", Direction & "Password", "secret")
+            SaveFTPPassword(Direction & "Password", "secret")
         Next
     End Sub
 
@@ -52,7 +52,7 @@ Public Class FtpTests
 
     <Fact>
     Public Sub RefusedLoginAndMissingFileShowTheirErrors()
-        SaveSetting("WeatherMachine", "FTPSession", "SaveDataPassword", "wrong")
+        SaveFTPPassword("SaveDataPassword", "wrong")
         Dim Console As MainConsole = StartConsole()
         Console.Button1.PerformClick()
         Assert.Equal("Permission denied", Console.FTPStatus.Text)
