@@ -19,8 +19,8 @@ Friend Class ComDialog
         ComText.Text = CStr(MainConsole.DefInstance.MSComm1.CommPort)
     End Sub
     Private Sub OKButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OKButton.Click
-        ' Every branch of the handler ends in Resume Next, so a failed open still reaches
-        ' SaveSetting and Hide.
+        ' A port that is unavailable keeps the dialog open and is not stored; any other error
+        ' resumes with the next statement.
         On Error GoTo L0
         'do a resync with the COM port
         Dim Temp As String
@@ -46,12 +46,12 @@ L0:
         If Err.Number = 68 Then
             Temp = "The COM port number " & MainConsole.DefInstance.MSComm1.CommPort & " is unavailable."
             MsgBox(Temp, MsgBoxStyle.Exclamation)
-            Resume Next
+            Exit Sub
         End If
         If Err.Number = &H1F42 Then
             Temp = "The COM port number " & MainConsole.DefInstance.MSComm1.CommPort & " is unavailable."
             MsgBox(Temp, MsgBoxStyle.Exclamation)
-            Resume Next
+            Exit Sub
         End If
         ' Closing a port that is already closed raises this error; it is ignored so the resync
         ' continues.

@@ -264,6 +264,7 @@ Partial Friend Class MainConsole
         Exit Function
 ErrorMsg:
         DebugWindow.Text = VB6.LoadResString(1120 + InitializeVars.LangID)
+        If mpssession.SessionID <> 0 Then mpssession.SignOff()
     End Function
 
 End Class

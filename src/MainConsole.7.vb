@@ -7,8 +7,8 @@ Partial Friend Class MainConsole
 	Inherits System.Windows.Forms.Form
     ''' <summary>
     ''' Sends one e-mail describing two rules joined by And. Any MAPI error jumps to the handler,
-    ''' which only puts a resource message in DebugWindow and returns, so the caller sees no
-    ''' exception.
+    ''' which puts a resource message in DebugWindow, signs a signed-on session off and returns, so
+    ''' the caller sees no exception.
     ''' </summary>
     Function DoubleAndEMail(ByRef Recipient As String, ByRef EventStr1 As String, ByRef CurrentVal1 As String, ByRef MeasureVal1 As String, ByRef Operand1 As String, ByRef EventStr2 As String, ByRef CurrentVal2 As String, ByRef MeasureVal2 As String, ByRef Operand2 As String)
         On Error GoTo Err_Handler
@@ -32,6 +32,7 @@ Partial Friend Class MainConsole
         Exit Function
 Err_Handler:
         DebugWindow.Text = VB6.LoadResString(LangID + 1120)
+        If mpssession.SessionID <> 0 Then mpssession.SignOff()
         Exit Function
     End Function
     ''' <summary>
@@ -52,6 +53,7 @@ Err_Handler:
         Exit Function
 Err_Handler:
         DebugWindow.Text = VB6.LoadResString(LangID + 1120)
+        If mpssession.SessionID <> 0 Then mpssession.SignOff()
         Exit Function
     End Function
     ''' <summary>

@@ -248,8 +248,10 @@ getftpfile:
         InetGet.Execute("", "Close", "", "")
 
         Exit Sub
-' Errors end the method with no status text and no log entry, unlike the upload path.
+' Errors are logged to problems.log, as on the upload path.
 GetDataFromFTPSiteERR:
+        DebugStr = "GetDataFTP Problem, ErrorString = " + Err.Description + "."
+        LogProblem()
         Exit Sub
     End Sub
     ''' <summary>
@@ -445,7 +447,6 @@ SendDataToFTPSiteERR:
         Dim g As Graphics
         g = e.Graphics
         DrawWindSpeedLine(g)
-        g.Dispose()
 
     End Sub
 

@@ -72,6 +72,7 @@ Partial Friend Class MainConsole
             If Not (components Is Nothing) Then
                 components.Dispose()
             End If
+            e.Dispose()
         End If
         ' The base call runs on both paths, so the window handle and child controls are always
         ' released.

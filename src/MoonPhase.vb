@@ -100,7 +100,8 @@ Module MoonPhase
     ''' </summary>
     Function CalculateMoonCounterWaxing(ByVal PercentFull As Double)
 
-        Select Case PercentFull
+        ' Rounded to one decimal, so a value between two bands, such as 2.94, falls in one.
+        Select Case Math.Round(PercentFull, 1)
 
             Case 0 To 2.9
                 InitializeVars.MoonStartCounter = 101
@@ -152,7 +153,8 @@ Module MoonPhase
 
     Function CalculateMoonCounterWaning(ByVal PercentFull As Double)
 
-        Select Case PercentFull
+        ' Rounded to one decimal, so a value between two bands, such as 2.94, falls in one.
+        Select Case Math.Round(PercentFull, 1)
 
             Case 0 To 2.9
                 InitializeVars.MoonStartCounter = 129

@@ -35,7 +35,7 @@ Module RecordPlayFile
 ErrorHandler:
 
         FileClose(1)
-        MsgBox("Unable to open the playback file: Please close this application delete this file manually.", MsgBoxStyle.Information)
+        MsgBox("Unable to play back the file: " & Err.Description, MsgBoxStyle.Information)
         Exit Function
 
     End Function

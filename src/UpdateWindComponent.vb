@@ -125,6 +125,7 @@ Module UpdateWindComponent
         myPoints = m
 
         f.FillPolygon(myBrush, myPoints)
+        myBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -235,6 +236,7 @@ Module UpdateWindComponent
         myPoints2 = j
 
         g.FillPolygon(myBrush, myPoints2)
+        myBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -464,7 +466,7 @@ Module UpdateWindComponent
     ''' A setting other than the four units keeps the current dial image.
     ''' </summary>
     Public Sub UpdateWindSpeedLabelPicture()
-        MainConsole.DefInstance.GustLabel.Text = VB6.LoadResString(1020) & " (" & SpeedStandardConstStr & ")"
+        MainConsole.DefInstance.GustLabel.Text = VB6.LoadResString(LangID + 1020) & " (" & SpeedStandardConstStr & ")"
         Dim GetUnit As String = GetSetting("WeatherMachine", "Conversion", "Speed")
         If GetUnit = "mph" Then
             MainConsole.DefInstance.Picture1.BackgroundImage = MainConsole.DefInstance.MPHPicture.Image
@@ -484,6 +486,7 @@ Module UpdateWindComponent
     Public Sub UpdateWindDialCircle(ByVal g As Graphics)
         Dim myBrush As New SolidBrush(System.Drawing.Color.Black)
         g.FillEllipse(myBrush, 37, 37, 13, 13)
+        myBrush.Dispose()
     End Sub
 
 End Module
