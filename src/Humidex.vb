@@ -5,7 +5,7 @@ Module Humidex
 	''' </summary>
 	Private Function CalculateOutsideHumidex()
 		Dim A As Object
-		Dim E, H, VapPress As Double
+		Dim E, VapPress As Double
 		Dim RetVal As Short
 		' Magnus form for saturation vapour pressure in hPa, with temperature in °C and humidity
 		' in percent. For 30 °C at 70%, vapour pressure is about 29.6, giving 30 + 5/9 × 19.6 ≈
@@ -23,7 +23,7 @@ Module Humidex
 
 	Private Function CalculateInsideHumidex()
 		Dim A As Object
-		Dim E, H, VapPress As Double
+		Dim E, VapPress As Double
 		Dim RetVal As Short
 		A = (7.5 * InsideTempVal) / (237.7 + InsideTempVal)
 		E = 10 ^ A

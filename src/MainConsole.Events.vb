@@ -427,8 +427,6 @@ End Sub
         If (SaveSession = False) And (GetSetting("WeatherMachine", "FTPSession", "GetDataFromWMR", "") = "Yes") Then
             Call MoonPhase.MoonPhaseSubroutine()
         End If
-        Dim S As String
-        S = Command()
         ' A command line of "min" in any letter case starts the console minimized and off the
         ' taskbar. It leaves the taskbar before it is shown: Mono recreates the window for that
         ' (OnLoad then minimizes the new one), and a window recreated once minimized may come up
@@ -557,8 +555,5 @@ Exception_Handler:
 
         End Select
 
-
-        If MSComm1.CommEvent = MSCommLib.OnCommConstants.comEvReceive Then
-        End If
     End Sub
 End Class

@@ -15,7 +15,6 @@ Partial Friend Class MainConsole
             WMRData = Asc((Mid(TmpStr, I, 1)))
             If WMRData = 255 Then
                 If ByteStr <> "" Then 'Disregard empty strings. Something was wrong w/data. Start again w/byte 255.
-                    tempint = Len(ByteStr)
                     ' ByteStr holds three characters per byte, as in "0A ", so character 2 is the
                     ' low hex digit of the first byte after the 255. Each Case value is compared
                     ' as a string, so a digit from A to F selects no Case.

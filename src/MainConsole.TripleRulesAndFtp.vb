@@ -2,7 +2,6 @@ Option Strict Off
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
 Imports System.Drawing.Drawing2D
-Imports XPCustomIcons
 Imports System.IO
 Imports AxSHDocVw
 Imports Microsoft.Win32

@@ -134,7 +134,6 @@ Partial Friend Class MainConsole
     Private TestByte As String
     Private FullByte As String
     Private Location_Renamed As Long
-    Private lngTempTimerID As Integer
     Private StrLen As Integer
     ''' <summary>
     ''' A Byte holds 0 to 255. Assigning a value outside that range throws OverflowException.
@@ -145,6 +144,5 @@ Partial Friend Class MainConsole
     ''' DirectCast before it can be used as a string or byte array.
     ''' </summary>
     Private InBuff As Object
-    Private tempint As Integer
 
 End Class

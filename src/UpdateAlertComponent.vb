@@ -14,14 +14,12 @@ Module UpdateAlertComponent
 		Dim dtmEMailAlert2 As Date
 		Dim dtmEMailAlert3 As Date
 		Dim dtmMinimumEMailAlert1and2 As Date
-		Dim dtmAlertLastFired As Date
 		Dim lngJustNowCheck As Long
         ' This sentinel stands for no LastFired value on alert 1 or alert 2. It reads as 1 January
         ' whichever way day and month are taken, so any alert time after 1950 wins the comparison
         ' with it.
         Dim daNoEMailAlertsHaveEverFired As Date
 		
-		'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
 		If GetSetting("WeatherMachine", "EMailAlert1", "Status", "") = "On" Or GetSetting("WeatherMachine", "EMailAlert2", "Status", "") = "On" Or GetSetting("WeatherMachine", "EMailAlert3", "Status", "") = "On" Then
 			' An alert with Status exactly "On" turns the label on. A missing key reads as "" and
 			' counts as off.
@@ -34,29 +32,21 @@ Module UpdateAlertComponent
 		' find first e-mail alert that is going to go off again after it's been
 		'here I find out when the next alert the next temp alerte will occur
 
-        'UPGRADE_WARNING: Couldn't resolve default property of object NoEMailAlertsHaveEverFired. Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         daNoEMailAlertsHaveEverFired = "1/1/1950 12:00:00 PM"
 
         'Get the lowest time of any of them from the registry
-        'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         If GetSetting("WeatherMachine", "EMailAlert1", "LastFired", "") = "" Then
-            'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             If GetSetting("WeatherMachine", "EMailAlert2", "LastFired", "") = "" Then
                 ' Neither alert 1 nor alert 2 has fired.
                 dtmMinimumEMailAlert1and2 = daNoEMailAlertsHaveEverFired
             Else
-                'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
                 dtmMinimumEMailAlert1and2 = CDate(GetSetting("WeatherMachine", "EMailAlert2", "LastFired", ""))
             End If
-            'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         ElseIf GetSetting("WeatherMachine", "EMailAlert2", "LastFired", "") = "" Then
-            'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             dtmMinimumEMailAlert1and2 = CDate(GetSetting("WeatherMachine", "EMailAlert1", "LastFired", ""))
         Else
             'No problem since we know there are values in each of these fields
-            'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             dtmEMailAlert1 = CDate(GetSetting("WeatherMachine", "EMailAlert1", "LastFired", ""))
-            'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             dtmEMailAlert2 = CDate(GetSetting("WeatherMachine", "EMailAlert2", "LastFired", ""))
             ' DateDiff gives alert 2 minus alert 1 in seconds, so a negative result keeps alert 1,
             ' the later of the two. For example, alert 1 at 10:00 and alert 2 at 09:00 gives
@@ -70,7 +60,6 @@ Module UpdateAlertComponent
         End If
 
         'The minimum of the two times duplicated
-        'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
         If GetSetting("WeatherMachine", "EMailAlert3", "LastFired", "") = "" Then
             ' A value still equal to the sentinel means no alert has fired, so the label is
             ' cleared instead of showing 1950.
@@ -81,7 +70,6 @@ Module UpdateAlertComponent
                 MainConsole.DefInstance.AlertLastSent.Text = dtmMinimumEMailAlert1and2
             End If
         Else
-            'UPGRADE_WARNING: Couldn't resolve default property of object GetSetting(). Click for more: 'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6A50421D-15FE-4896-8A1B-2EC21E9037B2"'
             dtmEMailAlert3 = CDate(GetSetting("WeatherMachine", "EMailAlert3", "LastFired", ""))
             ' The same later-of-two rule applies with alert 3. If alerts 1 and 2 never fired, the
             ' sentinel loses and alert 3's time is shown.

@@ -43,9 +43,7 @@ Module UpdateInsideComponent
     End Function
 
     Public Function UpdateBaroTimeArrays() As Object
-        Dim BaroCounter As Object
         Dim LoopCounter As Object
-        Dim intCounter As Object
 
         'Recall the current data 1 hour ago
         If DateDiff(DateInterval.Hour, CDate(InitializeVars.TimeBaroarrData(24)), Now) >= 1 Or IsDBNull(InitializeVars.BaroarrDataConvert(24, 1)) Then
