@@ -50,7 +50,7 @@ Friend Class AboutDialog
 
 	Private Sub AboutDialog_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		' LangID is added to each base resource ID to pick the strings for the chosen language.
-		Command1.Text = VB6.LoadResString(InitializeVars.LangID + 1065)
-		Label1.Text = VB6.LoadResString(InitializeVars.LangID + 1060) & vbLf & VB6.LoadResString(InitializeVars.LangID + 1061) & vbLf & VB6.LoadResString(InitializeVars.LangID + 1062) & vbLf & VB6.LoadResString(InitializeVars.LangID + 1087)
+		Command1.Text = VB6.LoadResString(InitializeVars.LangID + constOK)
+		Label1.Text = VB6.LoadResString(InitializeVars.LangID + constWMR918968WeatherMachine) & vbLf & VB6.LoadResString(InitializeVars.LangID + constVersion2) & vbLf & VB6.LoadResString(InitializeVars.LangID + constFormoreinfo) & vbLf & VB6.LoadResString(InitializeVars.LangID + constURLLocation)
 	End Sub
 End Class

@@ -11,11 +11,11 @@ Friend Class ComDialog
 
     Private Sub ComDialog_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Each caption ID is a base ID offset by InitializeVars.LangID.
-        DefInstance.Text = LoadResString(InitializeVars.LangID + 1034)
-        Label1.Text = LoadResString(InitializeVars.LangID + 1063)
-        Label2.Text = LoadResString(InitializeVars.LangID + 1064)
-        OKButton.Text = LoadResString(InitializeVars.LangID + 1065)
-        CancelButton_Renamed.Text = LoadResString(InitializeVars.LangID + 1066)
+        DefInstance.Text = LoadResString(InitializeVars.LangID + constChangeCOMport)
+        Label1.Text = LoadResString(InitializeVars.LangID + constResyncwithCOMport)
+        Label2.Text = LoadResString(InitializeVars.LangID + constPleasenoteitsometimestakes30)
+        OKButton.Text = LoadResString(InitializeVars.LangID + constOK)
+        CancelButton_Renamed.Text = LoadResString(InitializeVars.LangID + constCancel)
         ComText.Text = CStr(MainConsole.DefInstance.MSComm1.CommPort)
     End Sub
     Private Sub OKButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OKButton.Click

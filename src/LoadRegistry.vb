@@ -17,7 +17,7 @@ Module LoadRegistry
 		If GetSetting("WeatherMachine", "Startup", "CommPort", "") = "" Then
 			' The language is not read until further down, so this message uses whatever LangID
 			' already holds.
-			Call MsgBox(VB6.LoadResString(LangID + 1080), MsgBoxStyle.Information)
+			Call MsgBox(VB6.LoadResString(LangID + constThisappearstobethefirsttime), MsgBoxStyle.Information)
 			SaveSetting("WeatherMachine", "Startup", "CommPort", 1)
 			SaveSetting("WeatherMachine", "Startup", "DebugWindow", "off")
 			SaveSetting("WeatherMachine", "Startup", "UseFarenheit", "on")
@@ -163,33 +163,33 @@ Module LoadRegistry
 
 		SpeedStandard = GetSetting("WeatherMachine", "Conversion", "Speed", "")
 		If SpeedStandard = "mph" Then
-			SpeedStandardConstStr = VB6.LoadResString(LangID + 1075)
+			SpeedStandardConstStr = VB6.LoadResString(LangID + constmph)
 		ElseIf SpeedStandard = "kph" Then
-			SpeedStandardConstStr = VB6.LoadResString(LangID + 1076)
+			SpeedStandardConstStr = VB6.LoadResString(LangID + constkph)
 		ElseIf SpeedStandard = "m/s" Then
-			SpeedStandardConstStr = VB6.LoadResString(CShort(LangID + 1125))
+			SpeedStandardConstStr = VB6.LoadResString(CShort(LangID + constms))
 		ElseIf SpeedStandard = "knots" Then
-			SpeedStandardConstStr = VB6.LoadResString(CShort(LangID + 1126))
+			SpeedStandardConstStr = VB6.LoadResString(CShort(LangID + constknots))
 		End If
 
 		LengthStandard = GetSetting("WeatherMachine", "Conversion", "Length", "")
 		If LengthStandard = "mm" Then
-			LengthStandardConst = VB6.LoadResString(CShort(1121 + LangID))
+			LengthStandardConst = VB6.LoadResString(CShort(constmm + LangID))
 		ElseIf LengthStandard = "cm" Then
-			LengthStandardConst = VB6.LoadResString(CShort(1122 + LangID))
+			LengthStandardConst = VB6.LoadResString(CShort(constcm + LangID))
 		ElseIf LengthStandard = "inch" Then
-			LengthStandardConst = VB6.LoadResString(CShort(1123 + LangID))
+			LengthStandardConst = VB6.LoadResString(CShort(constinch + LangID))
 		End If
 
 		PressureStandard = GetSetting("WeatherMachine", "Conversion", "Pressure", "")
 		If PressureStandard = "mb" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + 1127))
+			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + constmb))
 		ElseIf PressureStandard = "hPa" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + 1128))
+			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + consthPa))
 		ElseIf PressureStandard = "inHg" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + 1129))
+			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + constinHg))
 		ElseIf PressureStandard = "mmHg" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + 1130))
+			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + constmmHg))
 		End If
 
 	End Sub

@@ -138,9 +138,9 @@ AutoScaleLoop1:
                         Loop
 
                         If IsDBNull(TimearrData(H, 2)) Then GoTo SkipWind4
-                        MainConsole.DefInstance.Frame7.Text = LoadResString(LangID + 1029) & TimearrData(H, 2) 'Changes title to the time of last data set
+                        MainConsole.DefInstance.Frame7.Text = LoadResString(LangID + constWindSpeedssince) & TimearrData(H, 2) 'Changes title to the time of last data set
                     Else
-                        MainConsole.DefInstance.Frame7.Text = LoadResString(LangID + 1029) & TimearrData(0, 2) 'Changes title to the time of last data set
+                        MainConsole.DefInstance.Frame7.Text = LoadResString(LangID + constWindSpeedssince) & TimearrData(0, 2) 'Changes title to the time of last data set
                     End If
 
 
@@ -487,7 +487,7 @@ ForcastSkip1:
 MoonSkip1:
 
                     Call MoonPhase.MoonPhaseSubroutine()
-                    MainConsole.DefInstance.LastUpdateOn.Text = LoadResString(LangID + 1032) & BaseMoonDate
+                    MainConsole.DefInstance.LastUpdateOn.Text = LoadResString(LangID + constLastupdateon) & BaseMoonDate
                 Case "[Alert]"
                     '-------------------------------------------
                     'now update the alert status labels

@@ -24,14 +24,14 @@ Partial Friend Class MainConsole
         mpmMessage.ResolveName()
         ' Resource IDs are offset by LangID, so each language's strings must sit at the same
         ' distance from its base. For example, with LangID 1000 the subject is resource 2115.
-        mpmMessage.MsgSubject = VB6.LoadResString(LangID + 1115)
-        mpmMessage.MsgNoteText = VB6.LoadResString(LangID + 1116) & Today & " " & TimeOfDay & ": " & vbLf & EventStr1 & VB6.LoadResString(LangID + 1117) & CurrentVal1 & " " & Operand1 & " " & MeasureVal1 & VB6.LoadResString(LangID + 1119) & EventStr2 & VB6.LoadResString(LangID + 1117) & CurrentVal2 & " " & Operand2 & " " & MeasureVal2
+        mpmMessage.MsgSubject = VB6.LoadResString(LangID + constWeatherMachineEMailAlert)
+        mpmMessage.MsgNoteText = VB6.LoadResString(LangID + constTheFollowingCondition) & Today & " " & TimeOfDay & ": " & vbLf & EventStr1 & VB6.LoadResString(LangID + constof) & CurrentVal1 & " " & Operand1 & " " & MeasureVal1 & VB6.LoadResString(LangID + constand) & EventStr2 & VB6.LoadResString(LangID + constof) & CurrentVal2 & " " & Operand2 & " " & MeasureVal2
         ' False sends without showing the compose dialog.
         mpmMessage.Send((False))
         mpssession.SignOff()
         Exit Function
 Err_Handler:
-        DebugWindow.Text = VB6.LoadResString(LangID + 1120)
+        DebugWindow.Text = VB6.LoadResString(LangID + constUnableSendMail)
         If mpssession.SessionID <> 0 Then mpssession.SignOff()
         Exit Function
     End Function
@@ -46,13 +46,13 @@ Err_Handler:
         mpmMessage.RecipAddress = Recipient
         mpmMessage.AddressResolveUI = False
         mpmMessage.ResolveName()
-        mpmMessage.MsgSubject = VB6.LoadResString(LangID + 1115)
-        mpmMessage.MsgNoteText = VB6.LoadResString(LangID + 1116) & Today & " " & TimeOfDay & ": " & vbLf & EventStr1 & VB6.LoadResString(LangID + 1117) & CurrentVal1 & " " & Operand1 & " " & MeasureVal1 & VB6.LoadResString(LangID + 1119) & EventStr2 & " " & VB6.LoadResString(LangID + 1117) & CurrentVal2 & " " & Operand2 & " " & MeasureVal2 & VB6.LoadResString(LangID + 1119) & EventStr3 & VB6.LoadResString(LangID + 1117) & CurrentVal3 & " " & Operand3 & " " & MeasureVal3
+        mpmMessage.MsgSubject = VB6.LoadResString(LangID + constWeatherMachineEMailAlert)
+        mpmMessage.MsgNoteText = VB6.LoadResString(LangID + constTheFollowingCondition) & Today & " " & TimeOfDay & ": " & vbLf & EventStr1 & VB6.LoadResString(LangID + constof) & CurrentVal1 & " " & Operand1 & " " & MeasureVal1 & VB6.LoadResString(LangID + constand) & EventStr2 & " " & VB6.LoadResString(LangID + constof) & CurrentVal2 & " " & Operand2 & " " & MeasureVal2 & VB6.LoadResString(LangID + constand) & EventStr3 & VB6.LoadResString(LangID + constof) & CurrentVal3 & " " & Operand3 & " " & MeasureVal3
         mpmMessage.Send((False))
         mpssession.SignOff()
         Exit Function
 Err_Handler:
-        DebugWindow.Text = VB6.LoadResString(LangID + 1120)
+        DebugWindow.Text = VB6.LoadResString(LangID + constUnableSendMail)
         If mpssession.SessionID <> 0 Then mpssession.SignOff()
         Exit Function
     End Function

@@ -35,13 +35,13 @@ Partial Class MainConsole
         If TempIsNull Then
             Exit Sub
         End If
-        TempIsNull = LabelInsideHighLow.Text = VB6.LoadResString(LangID + 1006)
+        TempIsNull = LabelInsideHighLow.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
-            LabelInsideHighLow.Text = VB6.LoadResString(LangID + 1007)
+            LabelInsideHighLow.Text = VB6.LoadResString(LangID + constLow)
             UpdateInsideMinMaxCaptions()
             Exit Sub
         End If
-        LabelInsideHighLow.Text = VB6.LoadResString(LangID + 1006)
+        LabelInsideHighLow.Text = VB6.LoadResString(LangID + consthigh)
         UpdateInsideMinMaxCaptions()
 	End Sub
 	''' <summary>
@@ -53,13 +53,13 @@ Partial Class MainConsole
         If TempIsNull Then
             Exit Sub
         End If
-        TempIsNull = LabelOutsideHighLow.Text = VB6.LoadResString(LangID + 1006)
+        TempIsNull = LabelOutsideHighLow.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
-            LabelOutsideHighLow.Text = VB6.LoadResString(LangID + 1007)
+            LabelOutsideHighLow.Text = VB6.LoadResString(LangID + constLow)
             UpdateOutsideMinMaxCaptions()
             Exit Sub
         End If
-        LabelOutsideHighLow.Text = VB6.LoadResString(LangID + 1006)
+        LabelOutsideHighLow.Text = VB6.LoadResString(LangID + consthigh)
         UpdateOutsideMinMaxCaptions()
 	End Sub
 	''' <summary>
@@ -71,13 +71,13 @@ Partial Class MainConsole
         If TempIsNull Then
             Exit Sub
         End If
-        TempIsNull = Sens1HighLowLabel.Text = VB6.LoadResString(LangID + 1006)
+        TempIsNull = Sens1HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
-            Sens1HighLowLabel.Text = VB6.LoadResString(LangID + 1007)
+            Sens1HighLowLabel.Text = VB6.LoadResString(LangID + constLow)
             UpdateOutsideSenor1MinMaxCaptions()
             Exit Sub
         End If
-        Sens1HighLowLabel.Text = VB6.LoadResString(LangID + 1006)
+        Sens1HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         UpdateOutsideSenor1MinMaxCaptions()
 	End Sub
 	''' <summary>
@@ -89,13 +89,13 @@ Partial Class MainConsole
         If TempIsNull Then
             Exit Sub
         End If
-        TempIsNull = Sens2HighLowLabel.Text = VB6.LoadResString(LangID + 1006)
+        TempIsNull = Sens2HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
-            Sens2HighLowLabel.Text = VB6.LoadResString(LangID + 1007)
+            Sens2HighLowLabel.Text = VB6.LoadResString(LangID + constLow)
             UpdateOutsideSenor2MinMaxCaptions()
             Exit Sub
         End If
-        Sens2HighLowLabel.Text = VB6.LoadResString(LangID + 1006)
+        Sens2HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         UpdateOutsideSenor2MinMaxCaptions()
 	End Sub
 	''' <summary>
@@ -107,13 +107,13 @@ Partial Class MainConsole
         If TempIsNull Then
             Exit Sub
         End If
-        TempIsNull = Sens3HighLowLabel.Text = VB6.LoadResString(LangID + 1006)
+        TempIsNull = Sens3HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
-            Sens3HighLowLabel.Text = VB6.LoadResString(LangID + 1007)
+            Sens3HighLowLabel.Text = VB6.LoadResString(LangID + constLow)
             UpdateOutsideSenor3MinMaxCaptions()
             Exit Sub
         End If
-        Sens3HighLowLabel.Text = VB6.LoadResString(LangID + 1006)
+        Sens3HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         UpdateOutsideSenor3MinMaxCaptions()
 	End Sub
 	''' <summary>
@@ -363,7 +363,7 @@ End Sub
 		DebugWindow.Text = ""
 		ErrorString = ""
 		ByteStr = ""
-		DefInstance.Text = VB6.LoadResString(LangID + 1060)
+		DefInstance.Text = VB6.LoadResString(LangID + constWMR918968WeatherMachine)
 		X = 0
 		PlayBackTimer.Enabled = False
 		Timer1.Enabled = True
@@ -465,20 +465,20 @@ End Sub
 
 Exception_Handler:
         If Err.Number = 68 Then
-            ErrorString = VB6.LoadResString(LangID + 1082) & MSComm1.CommPort & VB6.LoadResString(LangID + 1081)
+            ErrorString = VB6.LoadResString(LangID + constTheCOMportnumber) & MSComm1.CommPort & VB6.LoadResString(LangID + constisunavailable)
             MsgBox(ErrorString, MsgBoxStyle.Exclamation)
             ' Resume Next skips the failed statement, so the remaining settings and the humidex
             ' updates still run with the port closed.
             Resume Next
         End If
         If Err.Number = 8002 Then
-            ErrorString = VB6.LoadResString(LangID + 1082) & MSComm1.CommPort & VB6.LoadResString(LangID + 1081)
+            ErrorString = VB6.LoadResString(LangID + constTheCOMportnumber) & MSComm1.CommPort & VB6.LoadResString(LangID + constisunavailable)
             MsgBox(ErrorString, MsgBoxStyle.Exclamation)
             Resume Next
         End If
         If Err.Number = 8005 Then
             ' This error uses resource 1086 for the message tail instead of 1081.
-            ErrorString = VB6.LoadResString(LangID + 1082) & MSComm1.CommPort & VB6.LoadResString(LangID + 1086)
+            ErrorString = VB6.LoadResString(LangID + constTheCOMportnumber) & MSComm1.CommPort & VB6.LoadResString(LangID + constisalreadyopen)
             MsgBox(ErrorString, MsgBoxStyle.Exclamation)
             Resume Next
         End If

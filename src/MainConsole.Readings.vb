@@ -58,7 +58,7 @@ Partial Friend Class MainConsole
                             End Select
                         Case 3  ' Outside Data
                             If Len(ByteStr) = 21 Then
-                                DebugWindow.Text = VB6.LoadResString(LangID + 1002) & " ( " & ByteStr & ")"
+                                DebugWindow.Text = VB6.LoadResString(LangID + constOutsideData) & " ( " & ByteStr & ")"
                                 UpdateDataSet.UpdateOutsideDataSet(ByteStr)         'Update OutsideDataSet with Raw Data String
                                 ConvertDataSet.ConvertOutsideDataSet()              'Convert Data from OutsideDataSet
                                 UpdateOutsideComponent.UpdateOutsideData()          'Place Converted Data in Form
@@ -81,7 +81,7 @@ Partial Friend Class MainConsole
                             End Select
                         Case 5  ' Inside Data 918
                             If Len(ByteStr) = 33 Then
-                                DebugWindow.Text = VB6.LoadResString(LangID + 1009) & " ( " & ByteStr & ")"
+                                DebugWindow.Text = VB6.LoadResString(LangID + constInsideData) & " ( " & ByteStr & ")"
                                 UpdateDataSet.UpdateInside918DataSet(ByteStr)
                                 ConvertDataSet.ConvertInsideDataSet()
                                 ConvertDataSet.UpdateBarometricData()                       'Add current barometer to datasets
@@ -92,7 +92,7 @@ Partial Friend Class MainConsole
                             End If
                         Case 6  ' Inside Data 968
                             If Len(ByteStr) = 36 Then
-                                DebugWindow.Text = VB6.LoadResString(LangID + 1009) & " 968 ( " & ByteStr & ")"
+                                DebugWindow.Text = VB6.LoadResString(LangID + constInsideData) & " 968 ( " & ByteStr & ")"
                                 UpdateDataSet.UpdateInside968DataSet(ByteStr)
                                 ConvertDataSet.ConvertInsideDataSet()
                                 ConvertDataSet.UpdateBarometricData()                       'Add current barometer to datasets
@@ -107,7 +107,7 @@ Partial Friend Class MainConsole
                     ' reading changed.
                     EMailAlerts()                   'Determine if Alerts should be Sent
                     UpdateAlertComponent.UpdateAlertLabel()     'Check Status of Email Alert Settings
-                    DefInstance.LastUpdateOn.Text = VB6.LoadResString(LangID + 1032) & Today & "  " & TimeOfDay    'Update the Time/Date of last data transfer from a WMR station
+                    DefInstance.LastUpdateOn.Text = VB6.LoadResString(LangID + constLastupdateon) & Today & "  " & TimeOfDay    'Update the Time/Date of last data transfer from a WMR station
                     ' Clearing here makes the next 255 start a new frame. A 255 that follows
                     ' straight after finds ByteStr empty and is skipped.
                     ByteStr = ""
@@ -244,13 +244,13 @@ Partial Friend Class MainConsole
                 AxWebBrowser1.Navigate(WebBrowserURL1)
             End If
             WebBrowserView1 = False
-            SwitchView1.Text = VB6.LoadResString(LangID + 1011)
+            SwitchView1.Text = VB6.LoadResString(LangID + constChangetochart)
         Else
             AxWebBrowser1.Visible = False
             Frame6.Visible = True
             Refresh1.Visible = False
             WebBrowserView1 = True
-            SwitchView1.Text = VB6.LoadResString(LangID + 1010)
+            SwitchView1.Text = VB6.LoadResString(LangID + constChangetoimage)
         End If
     End Sub
 	
@@ -264,13 +264,13 @@ Partial Friend Class MainConsole
                 AxWebBrowser2.Navigate(WebBrowserURL2)
             End If
             WebBrowserView2 = False
-            SwitchView2.Text = VB6.LoadResString(LangID + 1011)
+            SwitchView2.Text = VB6.LoadResString(LangID + constChangetochart)
         Else
             AxWebBrowser2.Visible = False
             Frame7.Visible = True
             Refresh2.Visible = False
             WebBrowserView2 = True
-            SwitchView2.Text = VB6.LoadResString(LangID + 1010)
+            SwitchView2.Text = VB6.LoadResString(LangID + constChangetoimage)
         End If
     End Sub
 	

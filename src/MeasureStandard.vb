@@ -105,10 +105,10 @@ Friend Class MeasureStandard
             ' If every row is empty, the caption is left as it was.
             If IsDBNull(TimearrData(c, 2)) Then
             Else
-                MainConsole.DefInstance.Frame7.Text = LoadResString(InitializeVars.LangID + 1029) & TimearrData(c, 2)
+                MainConsole.DefInstance.Frame7.Text = LoadResString(InitializeVars.LangID + constWindSpeedssince) & TimearrData(c, 2)
             End If
         Else
-            MainConsole.DefInstance.Frame7.Text = LoadResString(InitializeVars.LangID + 1029) & TimearrData(0, 2)
+            MainConsole.DefInstance.Frame7.Text = LoadResString(InitializeVars.LangID + constWindSpeedssince) & TimearrData(0, 2)
 		End If
 		ConvertWindDataSet()
 		UpdateWindComponent.UpdateWindData()
@@ -146,15 +146,15 @@ Friend Class MeasureStandard
 	Private Sub LoadStrings()
 		' Captions go to the default instance, which is this form only when it was opened through
 		' DefInstance.
-		DefInstance.Text = LoadResString(LangID + 1073)
-		Frame1.Text = LoadResString(LangID + 1074)
-		Frame2.Text = LoadResString(LangID + 1003)
-		mph.Text = LoadResString(LangID + 1075)
-		kph.Text = LoadResString(LangID + 1076)
-		Farenheit.Text = LoadResString(LangID + 1078)
-		Celcius.Text = LoadResString(LangID + 1079)
-		OKButton.Text = LoadResString(LangID + 1065)
-		CancelButton_Renamed.Text = LoadResString(LangID + 1066)
+		DefInstance.Text = LoadResString(LangID + constMeasurestandard)
+		Frame1.Text = LoadResString(LangID + constSpeed)
+		Frame2.Text = LoadResString(LangID + constTemperature)
+		mph.Text = LoadResString(LangID + constmph)
+		kph.Text = LoadResString(LangID + constkph)
+		Farenheit.Text = LoadResString(LangID + constFarenheit)
+		Celcius.Text = LoadResString(LangID + constCelcius)
+		OKButton.Text = LoadResString(LangID + constOK)
+		CancelButton_Renamed.Text = LoadResString(LangID + constCancel)
 	End Sub
 	
 	''' <summary>

@@ -51,12 +51,12 @@ Friend Class ResetDialog
     Private Sub ResetDialog_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
         ' Captions come from string resources offset by LangID, replacing the designer texts on
         ' each load.
-        OKButton.Text = VB6.LoadResString(LangID + 1065)
-        CancelButton_Renamed.Text = VB6.LoadResString(LangID + 1066)
-        ResetDialog.DefInstance.Text = VB6.LoadResString(LangID + 1067)
-        InsideTempCheck.Text = VB6.LoadResString(LangID + 1068)
-        OutsideTempCheck.Text = VB6.LoadResString(LangID + 1069)
-        WindGustCheck.Text = VB6.LoadResString(LangID + 1070)
+        OKButton.Text = VB6.LoadResString(LangID + constOK)
+        CancelButton_Renamed.Text = VB6.LoadResString(LangID + constCancel)
+        ResetDialog.DefInstance.Text = VB6.LoadResString(LangID + constResetDataMenu)
+        InsideTempCheck.Text = VB6.LoadResString(LangID + constResetinside)
+        OutsideTempCheck.Text = VB6.LoadResString(LangID + constResetoutside)
+        WindGustCheck.Text = VB6.LoadResString(LangID + constResetmaximumwindgust)
     End Sub
     Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
         Me.Close()

@@ -56,19 +56,18 @@ Friend Class SetLanguageDialog
 	
 	''' <summary>
 	''' Resource ids are the English id plus LangID, so the German OK text is 1065 + 2000 = 3065.
-	''' The literals here match constOK, constCancel and constEnglishRadio to constFrenchRadio.
 	''' </summary>
 	Private Sub SetLanguageDialog_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		Dim strNewLanguage As String
 
 		'Form Buttons
-		OKButton.Text = VB6.LoadResString(1065 + LangID)
-		CancelButton_Renamed.Text = VB6.LoadResString(1066 + LangID)
+		OKButton.Text = VB6.LoadResString(constOK + LangID)
+		CancelButton_Renamed.Text = VB6.LoadResString(constCancel + LangID)
 
 		'Form Controls
-		EnglishRadio.Text = VB6.LoadResString(1088 + LangID)
-		GermanRadio.Text = VB6.LoadResString(1089 + LangID)
-		FrenchRadio.Text = VB6.LoadResString(1090 + LangID)
+		EnglishRadio.Text = VB6.LoadResString(constEnglishRadio + LangID)
+		GermanRadio.Text = VB6.LoadResString(constGermanRadio + LangID)
+		FrenchRadio.Text = VB6.LoadResString(constFrenchRadio + LangID)
 
 		' A missing or unknown setting leaves every radio button unchecked.
 		strNewLanguage = GetSetting("WeatherMachine", "Startup", "Language", "")

@@ -88,10 +88,6 @@ Module StringConstants
     Public Const constFormoreinfo As Integer = 1062
     Public Const constResyncwithCOMport As Integer = 1063
     Public Const constPleasenoteitsometimestakes30 As Integer = 1064
-    ''' <summary>
-    ''' SetLanguageDialog loads 1065 and 1066 as literals rather than through these names, so
-    ''' renumbering either one needs the same change there.
-    ''' </summary>
     Public Const constOK As Integer = 1065
     Public Const constCancel As Integer = 1066
     Public Const constResetDataMenu As Integer = 1067
@@ -115,9 +111,6 @@ Module StringConstants
     Public Const constUnabletoopenthesavefile As Integer = 1085
     Public Const constisalreadyopen As Integer = 1086
     Public Const constURLLocation As Integer = 1087
-    ''' <summary>
-    ''' The language dialog also uses 1088 to 1090 as literals for its three radio buttons.
-    ''' </summary>
     Public Const constEnglishRadio As Integer = 1088
     Public Const constGermanRadio As Integer = 1089
     Public Const constFrenchRadio As Integer = 1090

@@ -32,10 +32,10 @@ Module UpdateInsideComponent
     Public Function UpdateInsideMinMaxCaptions() As Object
 
         'set up the high/low or High & Low
-        If MainConsole.DefInstance.LabelInsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + 1006) Then
+        If MainConsole.DefInstance.LabelInsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then
             MainConsole.DefInstance.InsideHighLow.Text = InitializeVars.InsideMaxTempValConvert & InitializeVars.TempStandardConstStr
         Else
-            MainConsole.DefInstance.LabelInsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + 1007)
+            MainConsole.DefInstance.LabelInsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + constLow)
             MainConsole.DefInstance.InsideHighLow.Text = InitializeVars.InsideMinTempValConvert & InitializeVars.TempStandardConstStr
 
         End If

@@ -24,10 +24,10 @@ Module UpdateOutsideComponent
     Public Function UpdateOutsideMinMaxCaptions() As Object
 
         'set up the high/low or the High & Low
-        If MainConsole.DefInstance.LabelOutsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + 1006) Then
+        If MainConsole.DefInstance.LabelOutsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then
             MainConsole.DefInstance.OutsideHighLow.Text = InitializeVars.OutsideMaxTempValConvert & InitializeVars.TempStandardConstStr
         Else
-            MainConsole.DefInstance.LabelOutsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + 1007)
+            MainConsole.DefInstance.LabelOutsideHighLow.Text = VB6.LoadResString(InitializeVars.LangID + constLow)
             MainConsole.DefInstance.OutsideHighLow.Text = InitializeVars.OutsideMinTempValConvert & InitializeVars.TempStandardConstStr
 
         End If

@@ -22,10 +22,10 @@ Module UpdateOutsideSensor1Component
     Function UpdateOutsideSenor1MinMaxCaptions() As Object
 
         'set up the high/low or the High & Low
-        If MainConsole.DefInstance.Sens1HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + 1006) Then
+        If MainConsole.DefInstance.Sens1HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then
             MainConsole.DefInstance.Sens1HighLow.Text = InitializeVars.OutsideMaxTemp1ValConvert & InitializeVars.TempStandardConstStr
         Else
-            MainConsole.DefInstance.Sens1HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + 1007)
+            MainConsole.DefInstance.Sens1HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + constLow)
             MainConsole.DefInstance.Sens1HighLow.Text = InitializeVars.OutsideMinTemp1ValConvert & InitializeVars.TempStandardConstStr
 
         End If

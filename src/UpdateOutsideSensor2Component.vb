@@ -42,10 +42,10 @@ Module UpdateOutsideSensor2Component
     Function UpdateOutsideSenor2MinMaxCaptions() As Object
 
         'set up the high/low or the High & Low
-        If MainConsole.DefInstance.Sens2HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + 1006) Then
+        If MainConsole.DefInstance.Sens2HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then
             MainConsole.DefInstance.Sens2HighLow.Text = InitializeVars.OutsideMaxTemp2ValConvert & InitializeVars.TempStandardConstStr
         Else
-            MainConsole.DefInstance.Sens2HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + 1007)
+            MainConsole.DefInstance.Sens2HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + constLow)
             MainConsole.DefInstance.Sens2HighLow.Text = InitializeVars.OutsideMinTemp2ValConvert & InitializeVars.TempStandardConstStr
 
         End If

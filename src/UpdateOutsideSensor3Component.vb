@@ -42,10 +42,10 @@ Module UpdateOutsideSensor3Component
     Function UpdateOutsideSenor3MinMaxCaptions() As Object
 
         'set up the high/low or the High & Low
-        If MainConsole.DefInstance.Sens3HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + 1006) Then
+        If MainConsole.DefInstance.Sens3HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then
             MainConsole.DefInstance.Sens3HighLow.Text = InitializeVars.OutsideMaxTemp3ValConvert & InitializeVars.TempStandardConstStr
         Else
-            MainConsole.DefInstance.Sens3HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + 1007)
+            MainConsole.DefInstance.Sens3HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + constLow)
             MainConsole.DefInstance.Sens3HighLow.Text = InitializeVars.OutsideMinTemp3ValConvert & InitializeVars.TempStandardConstStr
 
         End If

@@ -17,9 +17,9 @@ Module UpdateRainComponent
         ' When the year is 0 the reset text is not written, and the frame keeps whatever it showed
         ' before.
         If InitializeVars.RainResetYearValConvert <> 0 Then _
-            MainConsole.DefInstance.RainFrame.Text = VB6.LoadResString(InitializeVars.LangID + 1024) & CDate(resettime) & " " & Date.Parse(resetdate, Globalization.CultureInfo.InvariantCulture)
+            MainConsole.DefInstance.RainFrame.Text = VB6.LoadResString(InitializeVars.LangID + constRainSince) & CDate(resettime) & " " & Date.Parse(resetdate, Globalization.CultureInfo.InvariantCulture)
         ' The rate unit is followed by resource string 1124.
-        MainConsole.DefInstance.RainRate.Text = CStr(InitializeVars.RainCurrentValConvert) & " " & InitializeVars.LengthStandardConst & VB6.LoadResString(InitializeVars.LangID + 1124S)
+        MainConsole.DefInstance.RainRate.Text = CStr(InitializeVars.RainCurrentValConvert) & " " & InitializeVars.LengthStandardConst & VB6.LoadResString(InitializeVars.LangID + consthr)
         MainConsole.DefInstance.RainTotal.Text = CStr(InitializeVars.RainTotalValConvert) & " " & InitializeVars.LengthStandardConst
         MainConsole.DefInstance.RainYesterday.Text = CStr(InitializeVars.RainYesterdayValConvert) & " " & InitializeVars.LengthStandardConst
 

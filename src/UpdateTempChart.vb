@@ -84,10 +84,10 @@ Module UpdateTempChart
 			qdsdata = IsDBNull(InitializeVars.TimearrData(rowcount, 1))
 			If qdsdata = True Then
 			Else
-				MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + 1013) & CStr(InitializeVars.TimearrData(rowcount, 1))
+				MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + constTemperaturessince) & CStr(InitializeVars.TimearrData(rowcount, 1))
 			End If
 		Else
-			MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + 1013) & CStr(InitializeVars.TimearrData(0, 1))
+			MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + constTemperaturessince) & CStr(InitializeVars.TimearrData(0, 1))
 		End If
 		
 		Call MainConsole.DefInstance.SendTempDataToChart()
@@ -170,9 +170,9 @@ Module UpdateTempChart
 			Do While IsDBNull(InitializeVars.TimearrData(rowcount, 1)) Or rowcount > 199
                 rowcount = rowcount + 1
 			Loop 
-			MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + 1013) & CStr(InitializeVars.TimearrData(rowcount, 1))
+			MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + constTemperaturessince) & CStr(InitializeVars.TimearrData(rowcount, 1))
 		Else
-			MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + 1013) & CStr(InitializeVars.TimearrData(0, 1))
+			MainConsole.DefInstance.Frame6.Text = VB6.LoadResString(InitializeVars.LangID + constTemperaturessince) & CStr(InitializeVars.TimearrData(0, 1))
 		End If
 		'***Time Section End***
 		

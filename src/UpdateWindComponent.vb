@@ -260,118 +260,118 @@ Module UpdateWindComponent
         If GetUnit = "mph" Then
             Select Case WindGustValConvert
                 Case 0 To 0.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1047)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce0)
                 Case 1 To 3
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1048)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce1)
                 Case 3.1 To 7
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1049)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce2)
                 Case 7.1 To 12
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1050)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce3)
                 Case 12.1 To 18
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1051)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce4)
                 Case 18.1 To 24
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1052)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce5)
                 Case 24.1 To 31
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1053)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce6)
                 Case 31.1 To 38
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1054)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce7)
                 Case 38.1 To 46
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1055)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce8)
                 Case 46.1 To 54
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1056)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce9)
                 Case 54.1 To 63
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1057)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce10)
                 Case 63.1 To 72
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1058)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce11)
                 Case 72.1 To 100
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1059)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce12)
             End Select
         ElseIf GetUnit = "kph" Then
             Select Case WindGustValConvert
                 Case 0 To 0.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1047)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce0)
                 Case 1 To 5
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1048)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce1)
                 Case 5.1 To 11
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1049)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce2)
                 Case 11.1 To 19
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1050)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce3)
                 Case 19.1 To 28
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1051)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce4)
                 Case 28.1 To 38
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1052)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce5)
                 Case 38.1 To 49
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1053)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce6)
                 Case 49.1 To 61
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1054)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce7)
                 Case 61.1 To 74
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1055)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce8)
                 Case 74.1 To 88
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1056)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce9)
                 Case 88.1 To 102
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1057)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce10)
                 Case 102.1 To 117
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1058)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce11)
                 Case 117.1 To 200
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1059)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce12)
             End Select
         ElseIf GetUnit = "m/s" Then
             Select Case WindGustValConvert
                 Case 0 To 0.29
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1047)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce0)
                 Case 0.3 To 1.5
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1048)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce1)
                 Case 1.6 To 3.3
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1049)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce2)
                 Case 3.4 To 5.4
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1050)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce3)
                 Case 5.5 To 7.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1051)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce4)
                 Case 8 To 10.7
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1052)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce5)
                 Case 10.8 To 13.8
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1053)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce6)
                 Case 13.9 To 17.1
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1054)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce7)
                 Case 17.2 To 20.7
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1055)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce8)
                 Case 20.8 To 24.4
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1056)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce9)
                 Case 24.5 To 28.4
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1057)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce10)
                 Case 28.5 To 32.6
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1058)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce11)
                 Case 32.7 To 200
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1059)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce12)
             End Select
         ElseIf GetUnit = "knots" Then
             Select Case WindGustValConvert
                 Case 0 To 0.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1047)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce0)
                 Case 1 To 3.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1048)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce1)
                 Case 4 To 6.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1049)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce2)
                 Case 7 To 10.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1050)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce3)
                 Case 11 To 16.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1051)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce4)
                 Case 17 To 21.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1052)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce5)
                 Case 22 To 27.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1053)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce6)
                 Case 28 To 33.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1054)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce7)
                 Case 34 To 40.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1055)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce8)
                 Case 41 To 47.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1056)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce9)
                 Case 48 To 55.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1057)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce10)
                 Case 56 To 63.9
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1058)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce11)
                 Case 64 To 200
-                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + 1059)
+                    MainConsole.DefInstance.BeaufortLabel.Text = VB6.LoadResString(LangID + constForce12)
             End Select
         End If
     End Function
@@ -466,7 +466,7 @@ Module UpdateWindComponent
     ''' A setting other than the four units keeps the current dial image.
     ''' </summary>
     Public Sub UpdateWindSpeedLabelPicture()
-        MainConsole.DefInstance.GustLabel.Text = VB6.LoadResString(LangID + 1020) & " (" & SpeedStandardConstStr & ")"
+        MainConsole.DefInstance.GustLabel.Text = VB6.LoadResString(LangID + constWindSpeed) & " (" & SpeedStandardConstStr & ")"
         Dim GetUnit As String = GetSetting("WeatherMachine", "Conversion", "Speed")
         If GetUnit = "mph" Then
             MainConsole.DefInstance.Picture1.BackgroundImage = MainConsole.DefInstance.MPHPicture.Image

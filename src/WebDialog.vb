@@ -55,11 +55,11 @@ Partial Friend Class WebDialog
 
 		' Load and configure form and controls
 		' OK and Cancel Buttons
-		Me.OKButton.Text = LoadResString(InitializeVars.LangID + 1065)
-		Me.CancelButton_Renamed.Text = LoadResString(InitializeVars.LangID + 1066)
-		Me.Label1.Text = LoadResString(InitializeVars.LangID + 1071)
-		Me.Label2.Text = LoadResString(InitializeVars.LangID + 1072)
-		DefInstance.Text = LoadResString(InitializeVars.LangID + 1036)
+		Me.OKButton.Text = LoadResString(InitializeVars.LangID + constOK)
+		Me.CancelButton_Renamed.Text = LoadResString(InitializeVars.LangID + constCancel)
+		Me.Label1.Text = LoadResString(InitializeVars.LangID + constWebaddressleftimage)
+		Me.Label2.Text = LoadResString(InitializeVars.LangID + constWebaddressrightimage)
+		DefInstance.Text = LoadResString(InitializeVars.LangID + constSetupwebimage)
 
 	End Sub
 
