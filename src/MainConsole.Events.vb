@@ -74,11 +74,11 @@ Partial Class MainConsole
         TempIsNull = Sens1HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
             Sens1HighLowLabel.Text = VB6.LoadResString(LangID + constLow)
-            UpdateOutsideSenor1MinMaxCaptions()
+            UpdateOutsideSensor1MinMaxCaptions()
             Exit Sub
         End If
         Sens1HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
-        UpdateOutsideSenor1MinMaxCaptions()
+        UpdateOutsideSensor1MinMaxCaptions()
 	End Sub
 	''' <summary>
 	''' Same toggle, for outside sensor 2.
@@ -92,11 +92,11 @@ Partial Class MainConsole
         TempIsNull = Sens2HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
             Sens2HighLowLabel.Text = VB6.LoadResString(LangID + constLow)
-            UpdateOutsideSenor2MinMaxCaptions()
+            UpdateOutsideSensor2MinMaxCaptions()
             Exit Sub
         End If
         Sens2HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
-        UpdateOutsideSenor2MinMaxCaptions()
+        UpdateOutsideSensor2MinMaxCaptions()
 	End Sub
 	''' <summary>
 	''' Same toggle, for outside sensor 3.
@@ -110,11 +110,11 @@ Partial Class MainConsole
         TempIsNull = Sens3HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
         If TempIsNull Then
             Sens3HighLowLabel.Text = VB6.LoadResString(LangID + constLow)
-            UpdateOutsideSenor3MinMaxCaptions()
+            UpdateOutsideSensor3MinMaxCaptions()
             Exit Sub
         End If
         Sens3HighLowLabel.Text = VB6.LoadResString(LangID + consthigh)
-        UpdateOutsideSenor3MinMaxCaptions()
+        UpdateOutsideSensor3MinMaxCaptions()
 	End Sub
 	''' <summary>
 	''' Cycles through the frames in the order outside, sensor 1, sensor 2, sensor 3. Each step

@@ -12,14 +12,14 @@ Module UpdateOutsideSensor1Component
         End With
 
         'Sets the High/Low for the outside Sensor 1
-        UpdateOutsideSenor1MinMaxCaptions()
+        UpdateOutsideSensor1MinMaxCaptions()
 
     End Function
     ''' <summary>
     ''' The current label text selects the value. Resource 1006 shows the maximum; any other text is
     ''' reset to 1007 and the minimum is shown.
     ''' </summary>
-    Function UpdateOutsideSenor1MinMaxCaptions() As Object
+    Function UpdateOutsideSensor1MinMaxCaptions() As Object
 
         'set up the high/low or the High & Low
         If MainConsole.DefInstance.Sens1HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then
@@ -45,7 +45,7 @@ Module UpdateOutsideSensor1Component
         End With
 
         'Sets the High/Low for the outside Sensor 1
-        UpdateOutsideSenor1MinMaxCaptions()
+        UpdateOutsideSensor1MinMaxCaptions()
 
     End Function
 

@@ -13,7 +13,7 @@ Module UpdateOutsideSensor2Component
 
 
         'Sets the High/Low for the outside Sensor 2
-        UpdateOutsideSenor2MinMaxCaptions()
+        UpdateOutsideSensor2MinMaxCaptions()
 
     End Function
 
@@ -32,14 +32,14 @@ Module UpdateOutsideSensor2Component
 
 
         'Sets the High/Low for the outside Sensor 2
-        UpdateOutsideSenor2MinMaxCaptions()
+        UpdateOutsideSensor2MinMaxCaptions()
 
     End Function
     ''' <summary>
     ''' The current label text selects the value. Resource 1006 shows the maximum; any other text is
     ''' reset to 1007 and the minimum is shown.
     ''' </summary>
-    Function UpdateOutsideSenor2MinMaxCaptions() As Object
+    Function UpdateOutsideSensor2MinMaxCaptions() As Object
 
         'set up the high/low or the High & Low
         If MainConsole.DefInstance.Sens2HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then

@@ -13,7 +13,7 @@ Module UpdateOutsideSensor3Component
 
 
         'Sets the High/Low for the outside Sensor 3
-        UpdateOutsideSenor3MinMaxCaptions()
+        UpdateOutsideSensor3MinMaxCaptions()
 
     End Function
     ''' <summary>
@@ -32,14 +32,14 @@ Module UpdateOutsideSensor3Component
 
 
         'Sets the High/Low for the outside Sensor 3
-        UpdateOutsideSenor3MinMaxCaptions()
+        UpdateOutsideSensor3MinMaxCaptions()
 
     End Function
     ''' <summary>
     ''' The current label text selects the value. Resource 1006 shows the maximum; any other text is
     ''' reset to 1007 and the minimum is shown.
     ''' </summary>
-    Function UpdateOutsideSenor3MinMaxCaptions() As Object
+    Function UpdateOutsideSensor3MinMaxCaptions() As Object
 
         'set up the high/low or the High & Low
         If MainConsole.DefInstance.Sens3HighLowLabel.Text = VB6.LoadResString(InitializeVars.LangID + consthigh) Then
