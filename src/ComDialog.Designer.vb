@@ -14,7 +14,7 @@ Partial Class ComDialog
 	Private components As System.ComponentModel.IContainer
     Public ToolTip1 As System.Windows.Forms.ToolTip
     Public WithEvents ComText As System.Windows.Forms.TextBox
-    Public WithEvents CancelButton_Renamed As System.Windows.Forms.Button
+    Public WithEvents CancelDialogButton As System.Windows.Forms.Button
     Public WithEvents OKButton As System.Windows.Forms.Button
     Public WithEvents Label2 As System.Windows.Forms.Label
     Public WithEvents Label1 As System.Windows.Forms.Label
@@ -27,7 +27,7 @@ Dim resources As System.Resources.ResourceManager = New System.Resources.Resourc
         Me.ToolTip1 = New System.Windows.Forms.ToolTip(components)
         Me.ToolTip1.Active = True
         Me.ComText = New System.Windows.Forms.TextBox
-        Me.CancelButton_Renamed = New System.Windows.Forms.Button
+        Me.CancelDialogButton = New System.Windows.Forms.Button
         Me.OKButton = New System.Windows.Forms.Button
         Me.Label2 = New System.Windows.Forms.Label
         Me.Label1 = New System.Windows.Forms.Label
@@ -73,20 +73,20 @@ Dim resources As System.Resources.ResourceManager = New System.Resources.Resourc
         Me.ComText.Visible = True
         Me.ComText.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
         Me.ComText.Name = "ComText"
-        Me.CancelButton_Renamed.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.CancelButton_Renamed.Text = "Cancel"
-        Me.CancelButton_Renamed.Size = New System.Drawing.Size(65, 25)
-        Me.CancelButton_Renamed.Location = New System.Drawing.Point(104, 112)
-        Me.CancelButton_Renamed.TabIndex = 1
-        Me.CancelButton_Renamed.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CancelButton_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton_Renamed.CausesValidation = True
-        Me.CancelButton_Renamed.Enabled = True
-        Me.CancelButton_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CancelButton_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.CancelButton_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.CancelButton_Renamed.TabStop = True
-        Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
+        Me.CancelDialogButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.CancelDialogButton.Text = "Cancel"
+        Me.CancelDialogButton.Size = New System.Drawing.Size(65, 25)
+        Me.CancelDialogButton.Location = New System.Drawing.Point(104, 112)
+        Me.CancelDialogButton.TabIndex = 1
+        Me.CancelDialogButton.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CancelDialogButton.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelDialogButton.CausesValidation = True
+        Me.CancelDialogButton.Enabled = True
+        Me.CancelDialogButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CancelDialogButton.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CancelDialogButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CancelDialogButton.TabStop = True
+        Me.CancelDialogButton.Name = "CancelDialogButton"
         Me.OKButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.OKButton.Text = "OK"
         Me.OKButton.Size = New System.Drawing.Size(65, 25)
@@ -135,7 +135,7 @@ Dim resources As System.Resources.ResourceManager = New System.Resources.Resourc
         Me.Label1.BorderStyle = System.Windows.Forms.BorderStyle.None
         Me.Label1.Name = "Label1"
         Me.Controls.Add(ComText)
-        Me.Controls.Add(CancelButton_Renamed)
+        Me.Controls.Add(CancelDialogButton)
         Me.Controls.Add(OKButton)
         Me.Controls.Add(Label2)
         Me.Controls.Add(Label1)

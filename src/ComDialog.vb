@@ -5,7 +5,7 @@ Imports Compatibility = Microsoft.VisualBasic.Compatibility
 Imports Microsoft.VisualBasic.Compatibility.VB6.Support
 Friend Class ComDialog
     Inherits System.Windows.Forms.Form
-    Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+    Private Sub CancelDialogButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelDialogButton.Click
         Me.Close()
     End Sub
 
@@ -15,7 +15,7 @@ Friend Class ComDialog
         Label1.Text = LoadResString(InitializeVars.LangID + constResyncwithCOMport)
         Label2.Text = LoadResString(InitializeVars.LangID + constPleasenoteitsometimestakes30)
         OKButton.Text = LoadResString(InitializeVars.LangID + constOK)
-        CancelButton_Renamed.Text = LoadResString(InitializeVars.LangID + constCancel)
+        CancelDialogButton.Text = LoadResString(InitializeVars.LangID + constCancel)
         ComText.Text = CStr(MainConsole.DefInstance.MSComm1.CommPort)
     End Sub
     Private Sub OKButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OKButton.Click

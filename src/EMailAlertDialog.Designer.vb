@@ -76,7 +76,7 @@ Partial Class EmailAlertDialog
 	Public WithEvents WhenLabel3 As System.Windows.Forms.Label
 	Public WithEvents SendMailLabel3 As System.Windows.Forms.Label
 	Public WithEvents BackGroundFrame3 As System.Windows.Forms.Panel
-	Public WithEvents CancelButton_Renamed As System.Windows.Forms.Button
+	Public WithEvents CancelDialogButton As System.Windows.Forms.Button
 	Public WithEvents OKButton As System.Windows.Forms.Button
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.
@@ -131,7 +131,7 @@ Partial Class EmailAlertDialog
         Me.Every3 = New System.Windows.Forms.RadioButton
         Me.WhenLabel3 = New System.Windows.Forms.Label
         Me.SendMailLabel3 = New System.Windows.Forms.Label
-        Me.CancelButton_Renamed = New System.Windows.Forms.Button
+        Me.CancelDialogButton = New System.Windows.Forms.Button
         Me.OKButton = New System.Windows.Forms.Button
         Me.BackgroundFrame1.SuspendLayout()
         Me.GLEFrame1.SuspendLayout()
@@ -819,18 +819,18 @@ Partial Class EmailAlertDialog
         Me.SendMailLabel3.TabIndex = 13
         Me.SendMailLabel3.Text = "Send mail to:"
         '
-        'CancelButton_Renamed
+        'CancelDialogButton
         '
-        Me.CancelButton_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.CancelButton_Renamed.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CancelButton_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CancelButton_Renamed.Location = New System.Drawing.Point(256, 296)
-        Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
-        Me.CancelButton_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.CancelButton_Renamed.Size = New System.Drawing.Size(81, 25)
-        Me.CancelButton_Renamed.TabIndex = 1
-        Me.CancelButton_Renamed.Text = "Cancel"
+        Me.CancelDialogButton.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelDialogButton.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CancelDialogButton.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CancelDialogButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CancelDialogButton.Location = New System.Drawing.Point(256, 296)
+        Me.CancelDialogButton.Name = "CancelDialogButton"
+        Me.CancelDialogButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CancelDialogButton.Size = New System.Drawing.Size(81, 25)
+        Me.CancelDialogButton.TabIndex = 1
+        Me.CancelDialogButton.Text = "Cancel"
         '
         'OKButton
         '
@@ -854,7 +854,7 @@ Partial Class EmailAlertDialog
         Me.Controls.Add(Me.BackgroundFrame1)
         Me.Controls.Add(Me.BackgroundFrame2)
         Me.Controls.Add(Me.BackGroundFrame3)
-        Me.Controls.Add(Me.CancelButton_Renamed)
+        Me.Controls.Add(Me.CancelDialogButton)
         Me.Controls.Add(Me.OKButton)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

@@ -35,7 +35,7 @@ Friend Class EmailAlertDialog
 	''' <summary>
 	''' Closes without saving. Settings are written only by OKButton and TurnAlertsOn.
 	''' </summary>
-	Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+	Private Sub CancelDialogButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelDialogButton.Click
 		Me.Close()
 	End Sub
 	

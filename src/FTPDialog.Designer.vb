@@ -47,7 +47,7 @@ Partial Class FTPDialog
 	Public WithEvents GetDataFromPasswordLabel As System.Windows.Forms.Label
 	Public WithEvents GetDataFromUserLabel As System.Windows.Forms.Label
 	Public WithEvents GetDataFromFrame As System.Windows.Forms.GroupBox
-	Public WithEvents CancelButton_Renamed As System.Windows.Forms.Button
+	Public WithEvents CancelDialogButton As System.Windows.Forms.Button
     Friend WithEvents FTPSaveDIRLocationLabel As System.Windows.Forms.Label
     Friend WithEvents SendDataToDIRLocationTextBox As System.Windows.Forms.TextBox
     Friend WithEvents GetDataFromDIRLocationTextBox As System.Windows.Forms.TextBox
@@ -86,7 +86,7 @@ Partial Class FTPDialog
         Me.FTPGetLocationLabel = New System.Windows.Forms.Label
         Me.GetDataFromPasswordLabel = New System.Windows.Forms.Label
         Me.GetDataFromUserLabel = New System.Windows.Forms.Label
-        Me.CancelButton_Renamed = New System.Windows.Forms.Button
+        Me.CancelDialogButton = New System.Windows.Forms.Button
         Me.OKButton = New System.Windows.Forms.Button
         Me.Label1 = New System.Windows.Forms.Label
         Me.Label2 = New System.Windows.Forms.Label
@@ -406,19 +406,19 @@ Partial Class FTPDialog
         Me.GetDataFromUserLabel.Text = "Username: "
         Me.GetDataFromUserLabel.TextAlign = System.Drawing.ContentAlignment.TopRight
         '
-        'CancelButton_Renamed
+        'CancelDialogButton
         '
-        Me.CancelButton_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.CancelButton_Renamed.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CancelButton_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CancelButton_Renamed.Location = New System.Drawing.Point(249, 399)
-        Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
-        Me.CancelButton_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.CancelButton_Renamed.Size = New System.Drawing.Size(81, 25)
-        Me.CancelButton_Renamed.TabIndex = 12
-        Me.CancelButton_Renamed.Text = "Cancel"
-        Me.CancelButton_Renamed.UseVisualStyleBackColor = False
+        Me.CancelDialogButton.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelDialogButton.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CancelDialogButton.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CancelDialogButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CancelDialogButton.Location = New System.Drawing.Point(249, 399)
+        Me.CancelDialogButton.Name = "CancelDialogButton"
+        Me.CancelDialogButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CancelDialogButton.Size = New System.Drawing.Size(81, 25)
+        Me.CancelDialogButton.TabIndex = 12
+        Me.CancelDialogButton.Text = "Cancel"
+        Me.CancelDialogButton.UseVisualStyleBackColor = False
         '
         'OKButton
         '
@@ -468,7 +468,7 @@ Partial Class FTPDialog
         Me.ClientSize = New System.Drawing.Size(443, 440)
         Me.Controls.Add(Me.Frame1)
         Me.Controls.Add(Me.GetDataFromFrame)
-        Me.Controls.Add(Me.CancelButton_Renamed)
+        Me.Controls.Add(Me.CancelDialogButton)
         Me.Controls.Add(Me.OKButton)
         Me.Cursor = System.Windows.Forms.Cursors.Default
         Me.Font = New System.Drawing.Font("Arial", 8.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))

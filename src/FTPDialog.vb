@@ -26,7 +26,7 @@ Friend Class FTPDialog
 	End Property
 #End Region
 	
-	Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+	Private Sub CancelDialogButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelDialogButton.Click
 		Me.Close()
 	End Sub
 	

@@ -178,7 +178,7 @@ Partial Class MainConsole
     Public Sub PlayBackTimer_Tick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles PlayBackTimer.Tick
         If Not EOF(3) Then
             TestByte = InputString(3, 1)
-            Location_Renamed = Loc(3)
+            PlayBackPosition = Loc(3)
             ' An empty read becomes Chr(0) so Asc has a character to work on.
             If TestByte = "" Then
                 TestByte = Chr(0)
@@ -187,7 +187,7 @@ Partial Class MainConsole
                 FullByte = TestByte
                 Do Until (CByte(Asc(TestByte)) = 255) Or (EOF(3))
                     TestByte = InputString(3, 1)
-                    Location_Renamed = Loc(3)
+                    PlayBackPosition = Loc(3)
                     If TestByte = "" Then
                         TestByte = Chr(0)
                         ' The substituted zero is appended, so the record keeps one character for

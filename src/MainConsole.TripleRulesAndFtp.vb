@@ -473,7 +473,7 @@ SendDataToFTPSiteERR:
     Sub Image7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Image7.Click
         If PlayBackTimer.Enabled = False Then
             ' The replay position restarts at 0 on every new replay.
-            Location_Renamed = 0
+            PlayBackPosition = 0
             FileOpen(3, "diary.txt", OpenMode.Binary)
             PlayBackTimer.Enabled = True
             ' Windows Forms timers cannot tick faster than the system timer resolution, so 1 ms

@@ -133,7 +133,7 @@ Partial Friend Class MainConsole
     Public SaveSession As Boolean
     Private TestByte As String
     Private FullByte As String
-    Private Location_Renamed As Long
+    Private PlayBackPosition As Long
     Private StrLen As Integer
     ''' <summary>
     ''' A Byte holds 0 to 255. Assigning a value outside that range throws OverflowException.

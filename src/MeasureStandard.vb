@@ -46,7 +46,7 @@ Friend Class MeasureStandard
 	''' <summary>
 	''' Cancel closes without saving or converting anything.
 	''' </summary>
-	Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+	Private Sub CancelDialogButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelDialogButton.Click
 		Me.Close()
 	End Sub
 	
@@ -154,7 +154,7 @@ Friend Class MeasureStandard
 		Farenheit.Text = LoadResString(LangID + constFarenheit)
 		Celcius.Text = LoadResString(LangID + constCelcius)
 		OKButton.Text = LoadResString(LangID + constOK)
-		CancelButton_Renamed.Text = LoadResString(LangID + constCancel)
+		CancelDialogButton.Text = LoadResString(LangID + constCancel)
 	End Sub
 	
 	''' <summary>

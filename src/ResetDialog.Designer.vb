@@ -17,7 +17,7 @@ Partial Class ResetDialog
     Public WithEvents WindGustCheck As System.Windows.Forms.CheckBox
     Public WithEvents OutsideTempCheck As System.Windows.Forms.CheckBox
     Public WithEvents InsideTempCheck As System.Windows.Forms.CheckBox
-    Public WithEvents CancelButton_Renamed As System.Windows.Forms.Button
+    Public WithEvents CancelDialogButton As System.Windows.Forms.Button
     Public WithEvents OKButton As System.Windows.Forms.Button
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.
@@ -30,7 +30,7 @@ Partial Class ResetDialog
         Me.WindGustCheck = New System.Windows.Forms.CheckBox
         Me.OutsideTempCheck = New System.Windows.Forms.CheckBox
         Me.InsideTempCheck = New System.Windows.Forms.CheckBox
-        Me.CancelButton_Renamed = New System.Windows.Forms.Button
+        Me.CancelDialogButton = New System.Windows.Forms.Button
         Me.OKButton = New System.Windows.Forms.Button
         Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.BackColor = System.Drawing.Color.FromArgb(255, 255, 192)
@@ -103,20 +103,20 @@ Partial Class ResetDialog
         Me.InsideTempCheck.CheckState = System.Windows.Forms.CheckState.Unchecked
         Me.InsideTempCheck.Visible = True
         Me.InsideTempCheck.Name = "InsideTempCheck"
-        Me.CancelButton_Renamed.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-        Me.CancelButton_Renamed.Text = "Cancel"
-        Me.CancelButton_Renamed.Size = New System.Drawing.Size(65, 25)
-        Me.CancelButton_Renamed.Location = New System.Drawing.Point(184, 120)
-        Me.CancelButton_Renamed.TabIndex = 1
-        Me.CancelButton_Renamed.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.CancelButton_Renamed.BackColor = System.Drawing.SystemColors.Control
-        Me.CancelButton_Renamed.CausesValidation = True
-        Me.CancelButton_Renamed.Enabled = True
-        Me.CancelButton_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-        Me.CancelButton_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-        Me.CancelButton_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-        Me.CancelButton_Renamed.TabStop = True
-        Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
+        Me.CancelDialogButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+        Me.CancelDialogButton.Text = "Cancel"
+        Me.CancelDialogButton.Size = New System.Drawing.Size(65, 25)
+        Me.CancelDialogButton.Location = New System.Drawing.Point(184, 120)
+        Me.CancelDialogButton.TabIndex = 1
+        Me.CancelDialogButton.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.CancelDialogButton.BackColor = System.Drawing.SystemColors.Control
+        Me.CancelDialogButton.CausesValidation = True
+        Me.CancelDialogButton.Enabled = True
+        Me.CancelDialogButton.ForeColor = System.Drawing.SystemColors.ControlText
+        Me.CancelDialogButton.Cursor = System.Windows.Forms.Cursors.Default
+        Me.CancelDialogButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+        Me.CancelDialogButton.TabStop = True
+        Me.CancelDialogButton.Name = "CancelDialogButton"
         Me.OKButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         Me.OKButton.Text = "OK"
         Me.OKButton.Size = New System.Drawing.Size(65, 25)
@@ -134,7 +134,7 @@ Partial Class ResetDialog
         Me.Controls.Add(WindGustCheck)
         Me.Controls.Add(OutsideTempCheck)
         Me.Controls.Add(InsideTempCheck)
-        Me.Controls.Add(CancelButton_Renamed)
+        Me.Controls.Add(CancelDialogButton)
         Me.Controls.Add(OKButton)
     End Sub
 #End Region 

@@ -52,13 +52,13 @@ Friend Class ResetDialog
         ' Captions come from string resources offset by LangID, replacing the designer texts on
         ' each load.
         OKButton.Text = VB6.LoadResString(LangID + constOK)
-        CancelButton_Renamed.Text = VB6.LoadResString(LangID + constCancel)
+        CancelDialogButton.Text = VB6.LoadResString(LangID + constCancel)
         ResetDialog.DefInstance.Text = VB6.LoadResString(LangID + constResetDataMenu)
         InsideTempCheck.Text = VB6.LoadResString(LangID + constResetinside)
         OutsideTempCheck.Text = VB6.LoadResString(LangID + constResetoutside)
         WindGustCheck.Text = VB6.LoadResString(LangID + constResetmaximumwindgust)
     End Sub
-    Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+    Private Sub CancelDialogButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelDialogButton.Click
         Me.Close()
 
     End Sub

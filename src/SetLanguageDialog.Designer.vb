@@ -15,7 +15,7 @@ Partial Class SetLanguageDialog
 	Public WithEvents FrenchRadio As System.Windows.Forms.RadioButton
 	Public WithEvents GermanRadio As System.Windows.Forms.RadioButton
 	Public WithEvents EnglishRadio As System.Windows.Forms.RadioButton
-	Public WithEvents CancelButton_Renamed As System.Windows.Forms.Button
+	Public WithEvents CancelDialogButton As System.Windows.Forms.Button
 	Public WithEvents OKButton As System.Windows.Forms.Button
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.
@@ -28,7 +28,7 @@ Partial Class SetLanguageDialog
 		Me.FrenchRadio = New System.Windows.Forms.RadioButton
 		Me.GermanRadio = New System.Windows.Forms.RadioButton
 		Me.EnglishRadio = New System.Windows.Forms.RadioButton
-		Me.CancelButton_Renamed = New System.Windows.Forms.Button
+		Me.CancelDialogButton = New System.Windows.Forms.Button
 		Me.OKButton = New System.Windows.Forms.Button
 		Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
 		Me.BackColor = System.Drawing.Color.FromArgb(CType(255, Byte), CType(255, Byte), CType(192, Byte))
@@ -104,20 +104,20 @@ Partial Class SetLanguageDialog
 		Me.EnglishRadio.Checked = False
 		Me.EnglishRadio.Visible = True
 		Me.EnglishRadio.Name = "EnglishRadio"
-		Me.CancelButton_Renamed.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-		Me.CancelButton_Renamed.Text = "Cancel"
-		Me.CancelButton_Renamed.Size = New System.Drawing.Size(65, 25)
-		Me.CancelButton_Renamed.Location = New System.Drawing.Point(96, 112)
-		Me.CancelButton_Renamed.TabIndex = 1
-		Me.CancelButton_Renamed.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CancelButton_Renamed.BackColor = System.Drawing.SystemColors.Control
-		Me.CancelButton_Renamed.CausesValidation = True
-		Me.CancelButton_Renamed.Enabled = True
-		Me.CancelButton_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.CancelButton_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-		Me.CancelButton_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.CancelButton_Renamed.TabStop = True
-		Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
+		Me.CancelDialogButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.CancelDialogButton.Text = "Cancel"
+		Me.CancelDialogButton.Size = New System.Drawing.Size(65, 25)
+		Me.CancelDialogButton.Location = New System.Drawing.Point(96, 112)
+		Me.CancelDialogButton.TabIndex = 1
+		Me.CancelDialogButton.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.CancelDialogButton.BackColor = System.Drawing.SystemColors.Control
+		Me.CancelDialogButton.CausesValidation = True
+		Me.CancelDialogButton.Enabled = True
+		Me.CancelDialogButton.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.CancelDialogButton.Cursor = System.Windows.Forms.Cursors.Default
+		Me.CancelDialogButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.CancelDialogButton.TabStop = True
+		Me.CancelDialogButton.Name = "CancelDialogButton"
 		Me.OKButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
 		Me.OKButton.Text = "OK"
 		Me.OKButton.Size = New System.Drawing.Size(65, 25)
@@ -135,7 +135,7 @@ Partial Class SetLanguageDialog
 		Me.Controls.Add(FrenchRadio)
 		Me.Controls.Add(GermanRadio)
 		Me.Controls.Add(EnglishRadio)
-		Me.Controls.Add(CancelButton_Renamed)
+		Me.Controls.Add(CancelDialogButton)
 		Me.Controls.Add(OKButton)
 	End Sub
 #End Region 

@@ -50,7 +50,7 @@ Friend Class SetLanguageDialog
 	End Property
 #End Region 
 	
-	Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+	Private Sub CancelDialogButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelDialogButton.Click
 		Me.Close()
 	End Sub
 	
@@ -62,7 +62,7 @@ Friend Class SetLanguageDialog
 
 		'Form Buttons
 		OKButton.Text = VB6.LoadResString(constOK + LangID)
-		CancelButton_Renamed.Text = VB6.LoadResString(constCancel + LangID)
+		CancelDialogButton.Text = VB6.LoadResString(constCancel + LangID)
 
 		'Form Controls
 		EnglishRadio.Text = VB6.LoadResString(constEnglishRadio + LangID)

@@ -15,7 +15,7 @@ Partial Friend Class WebDialog
 	Public ToolTip1 As System.Windows.Forms.ToolTip
 	Public WithEvents Text2 As System.Windows.Forms.TextBox
 	Public WithEvents Text1 As System.Windows.Forms.TextBox
-	Public WithEvents CancelButton_Renamed As System.Windows.Forms.Button
+	Public WithEvents CancelDialogButton As System.Windows.Forms.Button
 	Public WithEvents OKButton As System.Windows.Forms.Button
 	Public WithEvents Label2 As System.Windows.Forms.Label
 	Public WithEvents Label1 As System.Windows.Forms.Label
@@ -31,7 +31,7 @@ Partial Friend Class WebDialog
 		Me.ToolTip1.Active = True
 		Me.Text2 = New System.Windows.Forms.TextBox()
 		Me.Text1 = New System.Windows.Forms.TextBox()
-		Me.CancelButton_Renamed = New System.Windows.Forms.Button()
+		Me.CancelDialogButton = New System.Windows.Forms.Button()
 		Me.OKButton = New System.Windows.Forms.Button()
 		Me.Label2 = New System.Windows.Forms.Label()
 		Me.Label1 = New System.Windows.Forms.Label()
@@ -101,20 +101,20 @@ Partial Friend Class WebDialog
 		Me.Text1.Visible = True
 		Me.Text1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
 		Me.Text1.Name = "Text1"
-		Me.CancelButton_Renamed.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
-		Me.CancelButton_Renamed.BackColor = System.Drawing.SystemColors.Control
-		Me.CancelButton_Renamed.Text = "Cancel"
-		Me.CancelButton_Renamed.Size = New System.Drawing.Size(81, 25)
-		Me.CancelButton_Renamed.Location = New System.Drawing.Point(216, 160)
-		Me.CancelButton_Renamed.TabIndex = 1
-		Me.CancelButton_Renamed.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-		Me.CancelButton_Renamed.CausesValidation = True
-		Me.CancelButton_Renamed.Enabled = True
-		Me.CancelButton_Renamed.ForeColor = System.Drawing.SystemColors.ControlText
-		Me.CancelButton_Renamed.Cursor = System.Windows.Forms.Cursors.Default
-		Me.CancelButton_Renamed.RightToLeft = System.Windows.Forms.RightToLeft.No
-		Me.CancelButton_Renamed.TabStop = True
-		Me.CancelButton_Renamed.Name = "CancelButton_Renamed"
+		Me.CancelDialogButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
+		Me.CancelDialogButton.BackColor = System.Drawing.SystemColors.Control
+		Me.CancelDialogButton.Text = "Cancel"
+		Me.CancelDialogButton.Size = New System.Drawing.Size(81, 25)
+		Me.CancelDialogButton.Location = New System.Drawing.Point(216, 160)
+		Me.CancelDialogButton.TabIndex = 1
+		Me.CancelDialogButton.Font = New System.Drawing.Font("Arial", 8!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+		Me.CancelDialogButton.CausesValidation = True
+		Me.CancelDialogButton.Enabled = True
+		Me.CancelDialogButton.ForeColor = System.Drawing.SystemColors.ControlText
+		Me.CancelDialogButton.Cursor = System.Windows.Forms.Cursors.Default
+		Me.CancelDialogButton.RightToLeft = System.Windows.Forms.RightToLeft.No
+		Me.CancelDialogButton.TabStop = True
+		Me.CancelDialogButton.Name = "CancelDialogButton"
 		Me.OKButton.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
 		Me.OKButton.Text = "OK"
 		Me.OKButton.Size = New System.Drawing.Size(81, 25)
@@ -163,7 +163,7 @@ Partial Friend Class WebDialog
 		Me.Label1.Name = "Label1"
 		Me.Controls.Add(Me.Text2)
 		Me.Controls.Add(Me.Text1)
-		Me.Controls.Add(Me.CancelButton_Renamed)
+		Me.Controls.Add(Me.CancelDialogButton)
 		Me.Controls.Add(Me.OKButton)
 		Me.Controls.Add(Me.Label2)
 		Me.Controls.Add(Me.Label1)

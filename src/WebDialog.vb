@@ -45,7 +45,7 @@ Partial Friend Class WebDialog
 		InitializeComponent()
 	End Sub
 
-	Private Sub CancelButton_Renamed_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelButton_Renamed.Click
+	Private Sub CancelDialogButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CancelDialogButton.Click
 
 		Me.Close()
 
@@ -56,7 +56,7 @@ Partial Friend Class WebDialog
 		' Load and configure form and controls
 		' OK and Cancel Buttons
 		Me.OKButton.Text = LoadResString(InitializeVars.LangID + constOK)
-		Me.CancelButton_Renamed.Text = LoadResString(InitializeVars.LangID + constCancel)
+		Me.CancelDialogButton.Text = LoadResString(InitializeVars.LangID + constCancel)
 		Me.Label1.Text = LoadResString(InitializeVars.LangID + constWebaddressleftimage)
 		Me.Label2.Text = LoadResString(InitializeVars.LangID + constWebaddressrightimage)
 		DefInstance.Text = LoadResString(InitializeVars.LangID + constSetupwebimage)
