@@ -167,29 +167,29 @@ Module LoadRegistry
 		ElseIf SpeedStandard = "kph" Then
 			SpeedStandardConstStr = VB6.LoadResString(LangID + constkph)
 		ElseIf SpeedStandard = "m/s" Then
-			SpeedStandardConstStr = VB6.LoadResString(CShort(LangID + constms))
+			SpeedStandardConstStr = VB6.LoadResString(LangID + constms)
 		ElseIf SpeedStandard = "knots" Then
-			SpeedStandardConstStr = VB6.LoadResString(CShort(LangID + constknots))
+			SpeedStandardConstStr = VB6.LoadResString(LangID + constknots)
 		End If
 
 		LengthStandard = GetSetting("WeatherMachine", "Conversion", "Length", "")
 		If LengthStandard = "mm" Then
-			LengthStandardConst = VB6.LoadResString(CShort(constmm + LangID))
+			LengthStandardConst = VB6.LoadResString(constmm + LangID)
 		ElseIf LengthStandard = "cm" Then
-			LengthStandardConst = VB6.LoadResString(CShort(constcm + LangID))
+			LengthStandardConst = VB6.LoadResString(constcm + LangID)
 		ElseIf LengthStandard = "inch" Then
-			LengthStandardConst = VB6.LoadResString(CShort(constinch + LangID))
+			LengthStandardConst = VB6.LoadResString(constinch + LangID)
 		End If
 
 		PressureStandard = GetSetting("WeatherMachine", "Conversion", "Pressure", "")
 		If PressureStandard = "mb" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + constmb))
+			PressureStandardConstStr = VB6.LoadResString(LangID + constmb)
 		ElseIf PressureStandard = "hPa" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + consthPa))
+			PressureStandardConstStr = VB6.LoadResString(LangID + consthPa)
 		ElseIf PressureStandard = "inHg" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + constinHg))
+			PressureStandardConstStr = VB6.LoadResString(LangID + constinHg)
 		ElseIf PressureStandard = "mmHg" Then
-			PressureStandardConstStr = VB6.LoadResString(CShort(LangID + constmmHg))
+			PressureStandardConstStr = VB6.LoadResString(LangID + constmmHg)
 		End If
 
 	End Sub

@@ -65,21 +65,21 @@ Err_Handler:
         Select Case Operand
             Case "<"
                 If CSng(Value1) < CSng(Value2) Then
-                    Compare = CBool(True)
+                    Compare = True
                 Else
-                    Compare = CBool(False)
+                    Compare = False
                 End If
             Case ">"
                 If CSng(Value1) > CSng(Value2) Then
-                    Compare = CBool(True)
+                    Compare = True
                 Else
-                    Compare = CBool(False)
+                    Compare = False
                 End If
             Case "="
                 If CSng(Value1) = CSng(Value2) Then
-                    Compare = CBool(True)
+                    Compare = True
                 Else
-                    Compare = CBool(False)
+                    Compare = False
                 End If
         End Select
     End Function

@@ -356,7 +356,7 @@ GetDataFromFTPSiteERR:
 
         Exit Sub
 SendDataToFTPSiteERR:
-        DebugStr = "SendDataFTP Problem, state = " + CStr(1) + ", ErrorString = " + Err.Description + "."
+        DebugStr = "SendDataFTP Problem, state = 1, ErrorString = " + Err.Description + "."
         LogProblem()
         Exit Sub
     End Sub
