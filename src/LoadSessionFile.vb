@@ -527,10 +527,10 @@ isOpen:
     ''' ends it. Callers add 1 afterwards to step past the tab.
     ''' </summary>
     Private Function BuildTempChar(ByRef TmpStr As String, ByRef StringPosition As Short) As String
-        ' Stops only at a tab (Chr 9), so every field on a line must end with one, including the
+        ' Stops only at a tab, so every field on a line must end with one, including the
         ' last. For "12.5<tab>7<tab>" starting at 1, this returns "12.5" and leaves StringPosition
         ' on the tab at 5.
-        Do While Mid(TmpStr, StringPosition, 1) <> Chr(9)
+        Do While Mid(TmpStr, StringPosition, 1) <> vbTab
             BuildTempChar = BuildTempChar & Mid(TmpStr, StringPosition, 1)
             StringPosition = StringPosition + 1
         Loop
